@@ -13,6 +13,17 @@ Partial Public Class clDeviceInfo
         A_224AF_V3
         A_424AAF_V1
         A_224A10
+        A_424AF
+        A_424D
+        A_424D_INV
+        A_424UPT
+        A_424UPT2
+        A_555
+        A_330A_C
+        A_SU
+        VS2_5_10V
+        VS2_Dut_input
+        UIN
     End Enum
     Public Enum eFunction As Integer
         Отключены
