@@ -45,7 +45,7 @@ Partial Class Form1
     Friend WithEvents GB_USART As System.Windows.Forms.GroupBox
     Friend WithEvents RB_ModBus_rtu As System.Windows.Forms.RadioButton
     Friend WithEvents RB_Omnicomm As System.Windows.Forms.RadioButton
-    Friend WithEvents RB_Centronix As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_Torviria As System.Windows.Forms.RadioButton
     Friend WithEvents GB_F As System.Windows.Forms.GroupBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents NUD_Fmax_out As System.Windows.Forms.NumericUpDown

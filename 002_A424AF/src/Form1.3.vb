@@ -4,12 +4,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Заморозка перерисовки элементов формы
-    ''' </summary>
-    ''' <param name="hwndLock">Handle элемента для заморозки (как правило, форма)</param>
-    Declare Function LockWindowUpdate Lib "user32" (ByVal hwndLock As Long) As Long
-
-    ''' <summary>
     ''' Событие 'закончилась команда работы с устройством'
     ''' </summary>
     ''' <param name="CMD">Какая команда работы</param>
@@ -20,7 +14,7 @@ Partial Public Class Form1
         If Rezult = DialogResult.OK Then
             Dim tmp As Single
             Select Case CMD
-                Case Global.Device.clDevice.eCMD.CONNECT_USB
+                Case Global.Device.clDevice.eCMD.DetectDevice
                     tsInterface.Text = "USB"
                     lblPort.Text = device.comport.Port.PortName
                     lblDevice.Text = device.DeviceProgram.GetName
@@ -28,12 +22,12 @@ Partial Public Class Form1
 
                     ' IIf returns Object, which is converted to Boolean here. A group or output is
                     ' enabled only if its function appears in GetFunction.
-                    GB_F.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.F_ZONE_ALU) > -1, True, False)
-                    GB_USART.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.U_VERIFY) > -1, True, False)
-                    OutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Out_CH) > -1, True, False)
-                    lblOutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Out_CH) > -1, True, False)
-                    OutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Out_A) > -1, True, False)
-                    lblOutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Out_A) > -1, True, False)
+                    GB_F.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
+                    GB_USART.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.USART) > -1, True, False)
+                    OutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
+                    lblOutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
+                    OutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1, True, False)
+                    lblOutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1, True, False)
 
                     ' cnt is the 1-based tab position. Every tab's controls are re-enabled first,
                     ' so a later connection to a device with more inputs gets them back. Then tabs
@@ -185,10 +179,9 @@ Partial Public Class Form1
                         End With
                     End If
                     ' END is sent only after the UI has been configured for the connected device.
-                    device.RUN(Global.Device.clDevice.eCMD.END)
+                    device.RUN(Global.Device.clDevice.eCMD.ReadAll)
 
-                Case Global.Device.clDevice.eCMD.READ_MEM, _
-                     Global.Device.clDevice.eCMD.READ_SETTINGS
+                Case Global.Device.clDevice.eCMD.ReadAll
                     'кириллица
                     If device.DeviceDevice.GetTypeDevice = eDevices.A_330A_C Then
                         lblDevice.Text = lblDevice.Text & "[" & device.DeviceDevice.KOEF(55).ToString("f1") & "]"
@@ -254,17 +247,17 @@ Partial Public Class Form1
                     End If
 
                     ' FillDeviceInfo runs first and FillUI follows; both run before the Reset
-                    ' calls below. FillUI is skipped when the program-side type is A_EMPTY.
+                    ' calls below. FillUI is skipped when the program-side type is NONE.
                     device.FillDeviceInfo(device.DeviceDevice, device.DeviceProgram)
-                    If device.DeviceProgram.GetTypeDevice <> eDevices.A_EMPTY Then
+                    If device.DeviceProgram.GetTypeDevice <> eDevices.NONE Then
                         FillUI()
                     End If
-                    device.DeviceProgram.Reset()
-                    device.DeviceDevice.Reset()
+                    device.DeviceProgram.Reset(False)
+                    device.DeviceDevice.Reset(False)
 
                     enable_panels(True)
 
-                Case Global.Device.clDevice.eCMD.READ_VERIFY
+                Case Global.Device.clDevice.eCMD.VerifyAll
                     ' The dialog is modal, so the panels are re-enabled only after it closes. The
                     ' form is disposed right after.
                     Dim frm As New frmVerify(device.DeviceDevice, device.DeviceProgram)
@@ -273,19 +266,18 @@ Partial Public Class Form1
                     frm = Nothing
                     enable_panels(True)
 
-                Case Global.Device.clDevice.eCMD.READ_MEM_DEF
-                    If device.DeviceProgram.GetTypeDevice <> eDevices.A_EMPTY Then
+                Case Global.Device.clDevice.eCMD.WriteAll
+                    If device.DeviceProgram.GetTypeDevice <> eDevices.NONE Then
                         FillUI()
                     End If
                     enable_panels(True)
 
-                Case Global.Device.clDevice.eCMD.WRITE_MEM_DEF, _
-                     Global.Device.clDevice.eCMD.WRITE_MEM
+                Case Global.Device.clDevice.eCMD.WriteKoef
                     enable_panels(True)
 
                 ' Measurement is stopped, and every live readout and status color returns to its
                 ' empty state so that no old values remain on screen.
-                Case Global.Device.clDevice.eCMD.RESET
+                Case Global.Device.clDevice.eCMD.ThreadValuesOnOff
                     device.ThreadValuesStatus = False
                     btnStream.Text = "Включить измерение"
                     F_sensor1.Text = ""
@@ -432,7 +424,7 @@ Partial Public Class Form1
         If C_sensor3.Enabled Then C_sensor3.Text = device.DeviceDevice.KOEF(45).ToString("N1")
         If C_sensor4.Enabled Then C_sensor4.Text = device.DeviceDevice.KOEF(46).ToString("N1")
         ' Bak receives the label text. For a disabled channel this is whatever text the label last
-        ' held, which is empty after RESET.
+        ' held, which is empty after ThreadValuesOnOff.
         sensor1.Bak = C_sensor1.Text
         sensor2.Bak = C_sensor2.Text
         sensor3.Bak = C_sensor3.Text

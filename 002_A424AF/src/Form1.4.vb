@@ -14,7 +14,7 @@ Partial Public Class Form1
         ' shows the warning, and every control after the failing one keeps its old state.
         Try
             oDeviceInfo = device.DeviceDevice
-            ' This is re-enabled on every fill because the A_424_AF_2_1G branch turns it off.
+            ' This is re-enabled on every fill because the A_224AF_V2 branch turns it off.
             rbIN_A.Enabled = True
             chPulUpR_Input.Enabled = False
             NUD_Tizm.Value = oDeviceInfo.KOEF(28, True)
@@ -23,9 +23,9 @@ Partial Public Class Form1
             NUD_Fmin_in.Value = oDeviceInfo.KOEF(29, True)
             tmpSingle = oDeviceInfo.KOEF(30, True)
             NUD_Fmax_in.Value = oDeviceInfo.KOEF(30, True)
-            ' Output frequency slots 31/32 are only loaded when the program lists VS2_Dut_out_F
+            ' Output frequency slots 31/32 are only loaded when the program lists Частотный_Выход
             ' among its functions. Otherwise the output controls keep whatever they held.
-            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.VS2_Dut_out_F) > -1, True, False)
+            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Частотный_Выход) > -1, True, False)
             If tmp_true Then
                 NUD_Fmin_out.Value = oDeviceInfo.KOEF(31, True)
                 NUD_Fmax_out.Value = oDeviceInfo.KOEF(32, True)
@@ -40,15 +40,15 @@ Partial Public Class Form1
             ' NUD_Tizm_ValueChanged writes the same codes back.
             Select Case oDeviceInfo.KOEF(33, True)
                 Case 0
-                    RB_Centronix.Checked = True
+                    RB_Torviria.Checked = True
                 Case 1
                     RB_Omnicomm.Checked = True
                 Case 2
                     RB_ModBus_rtu.Checked = True
                 Case 3
-                    RB_Centronix_MD.Checked = True
+                    RB_Torviria_MD.Checked = True
                 Case Else
-                    RB_Centronix.Checked = False
+                    RB_Torviria.Checked = False
 
                     RB_Omnicomm.Checked = False
 
@@ -64,7 +64,7 @@ Partial Public Class Form1
             sensor4.FullBak = oDeviceInfo.KOEF(27, True).ToString("N2")
 
             Select Case device.DeviceDevice.GetTypeDevice
-                Case Global.Device.clDeviceInfo.eDevices.A_424_AF_1
+                Case Global.Device.clDeviceInfo.eDevices.A_424AF_V1
                     pnlInRegim.Enabled = False
                     pnlInF.Enabled = True
 
@@ -109,7 +109,7 @@ Partial Public Class Form1
                     chPullUpR_Click(Nothing, Nothing)
                     rb5V_Click(Nothing, Nothing)
 
-                Case Global.Device.clDeviceInfo.eDevices.A_424_AF_2_1G
+                Case Global.Device.clDeviceInfo.eDevices.A_224AF_V2
                     pnlInRegim.Enabled = False
                     pnlInF.Enabled = True
 
@@ -162,7 +162,7 @@ Partial Public Class Form1
                     chPullUpR_Click(Nothing, Nothing)
                     rb5V_Click(Nothing, Nothing)
 
-                Case Global.Device.clDeviceInfo.eDevices.A_424_AF_2_1_0G
+                Case Global.Device.clDeviceInfo.eDevices.A_224AF_V3
                     pnlInRegim.Enabled = False
                     pnlInF.Enabled = False
 
@@ -262,9 +262,9 @@ Partial Public Class Form1
                     Label14.Text = "Частота, Гц"
             End Select
 
-            ' Checks the write flags before sending. When the program has the VS2_Dut_out_A
+            ' Checks the write flags before sending. When the program has the Аналоговый_Выход
             ' function and the output is analog (57 = 1), the output pull-up (58) is forced off
-            ' before SAVE_CONFIG.
+            ' before WriteAll.
             oDeviceInfo = Nothing
         Catch ex As Exception
             MessageBox.Show("ВНИМАНИЕ!!!" & vbCrLf & "Введены некоректные данные! Возможно не все параметры изменены!", "Конфигуратор", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -281,7 +281,7 @@ Partial Public Class Form1
             ' Panels stay disabled while the exchange runs, which keeps a second command from
             ' starting meanwhile.
             enable_panels(False)
-            device.RUN(Global.Device.clDevice.eCMD.CONNECT, Nothing)
+            device.RUN(Global.Device.clDevice.eCMD.DetectDevice, Nothing)
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
@@ -309,14 +309,14 @@ Partial Public Class Form1
             enable_panels(False)
 
             Dim tmp_true As Boolean
-            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.VS2_Dut_out_A) > -1, True, False)
+            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Аналоговый_Выход) > -1, True, False)
             If tmp_true Then
                 If device.DeviceProgram.KOEF(57, True) = 1 Then
                     device.DeviceProgram.KOEF(58, True) = 0
                 End If
             End If
 
-            device.RUN(Global.Device.clDevice.eCMD.SAVE_CONFIG, Nothing)
+            device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)
 
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -329,7 +329,7 @@ Partial Public Class Form1
     ''' controls on every change. During FillUI it can therefore store values for controls that are
     ''' not loaded yet.
     ''' </summary>
-    Private Sub NUD_Tizm_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Tizm.ValueChanged, Nud_adress.ValueChanged, CH_ThreadOnOff.CheckedChanged, RB_Centronix.CheckedChanged, RB_Omnicomm.CheckedChanged, RB_ModBus_rtu.CheckedChanged, RB_Centronix_MD.CheckedChanged
+    Private Sub NUD_Tizm_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUD_Tizm.ValueChanged, Nud_adress.ValueChanged, CH_ThreadOnOff.CheckedChanged, RB_Torviria.CheckedChanged, RB_Omnicomm.CheckedChanged, RB_ModBus_rtu.CheckedChanged, RB_Torviria_MD.CheckedChanged
         If (device Is Nothing) = False Then
             With device.DeviceProgram
                 .KOEF(28, True) = Convert.ToSingle(NUD_Tizm.Value)
@@ -341,7 +341,7 @@ Partial Public Class Form1
                 End If
 
                 ' If no protocol button is checked, slot 33 keeps its previous value.
-                If RB_Centronix.Checked Then
+                If RB_Torviria.Checked Then
                     .KOEF(33, True) = 0
                 End If
                 If RB_Omnicomm.Checked Then
@@ -350,7 +350,7 @@ Partial Public Class Form1
                 If RB_ModBus_rtu.Checked Then
                     .KOEF(33, True) = 2
                 End If
-                If RB_Centronix_MD.Checked Then
+                If RB_Torviria_MD.Checked Then
                     .KOEF(33, True) = 3
                 End If
 
@@ -532,7 +532,7 @@ Partial Public Class Form1
                 Dim dx_ As Single = 1
                 sensor1.CalculateTrendAndKoef(dx_)
                 enable_panels(False)
-                device.RUN(Global.Device.clDevice.eCMD.WRITE, 0)
+                device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 0)
             End If
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -547,7 +547,7 @@ Partial Public Class Form1
                 Dim dx_ As Single = 1
                 sensor2.CalculateTrendAndKoef(dx_)
                 enable_panels(False)
-                device.RUN(Global.Device.clDevice.eCMD.WRITE, 1)
+                device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 1)
             End If
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -562,7 +562,7 @@ Partial Public Class Form1
                 Dim dx_ As Single = 1
                 sensor3.CalculateTrendAndKoef(dx_)
                 enable_panels(False)
-                device.RUN(Global.Device.clDevice.eCMD.WRITE, 2)
+                device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 2)
             End If
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -577,7 +577,7 @@ Partial Public Class Form1
                 Dim dx_ As Single = 1
                 sensor4.CalculateTrendAndKoef(dx_)
                 enable_panels(False)
-                device.RUN(Global.Device.clDevice.eCMD.WRITE, 3)
+                device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 3)
             End If
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -586,7 +586,7 @@ Partial Public Class Form1
     Private Sub tbnVerifyAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbnVerifyAll.Click
         If device.IsProgress = False Then
             enable_panels(False)
-            device.RUN(Global.Device.clDevice.eCMD.VERIFY, Nothing)
+            device.RUN(Global.Device.clDevice.eCMD.VerifyAll, Nothing)
         Else
             MessageBox.Show("Идет обмен данных с устройством!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
@@ -599,7 +599,7 @@ Partial Public Class Form1
     Private Sub btnStream_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStream.Click
         If device.IsProgress = False Then
 
-            device.RUN(Global.Device.clDevice.eCMD.STREAM, Nothing)
+            device.RUN(Global.Device.clDevice.eCMD.ThreadValuesOnOff, Nothing)
             btnStream.Text = "Откл. измерение"
         Else
             device.ThreadValuesStatus = False

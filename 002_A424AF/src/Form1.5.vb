@@ -131,7 +131,7 @@ Partial Public Class Form1
                 enable_panels(False)
                 ' Default fills the program values before RUN is started with the program command.
                 device.DeviceProgram.Default()
-                device.RUN(Global.Device.clDevice.eCMD.cmdProgram, Nothing)
+                device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)
             End If
         End If
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class Form1
                 ' command runs.
                 device.DeviceProgram.KOEF(Const_Device.STP_LINE4, True) = Convert.ToSingle(frm.NumericUpDown1.Value)
                 device.DeviceDevice.KOEF(Const_Device.STP_LINE4, True) = Convert.ToSingle(frm.NumericUpDown1.Value)
-                device.RUN(Global.Device.clDevice.eCMD.cmdProgram, Nothing)
+                device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)
             End If
 
         End If

@@ -65,7 +65,7 @@ Partial Public Class Form1
     Friend WithEvents btnStream As System.Windows.Forms.ToolStripButton
     Friend WithEvents OpenFileDialog2 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents SaveFileDialog2 As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents RB_Centronix_MD As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_Torviria_MD As System.Windows.Forms.RadioButton
     Friend WithEvents btnDefault As System.Windows.Forms.ToolStripButton
     Friend WithEvents chPullUpR As System.Windows.Forms.CheckBox
     Friend WithEvents rbIN_F As System.Windows.Forms.RadioButton
