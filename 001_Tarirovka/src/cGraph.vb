@@ -518,6 +518,27 @@ Public Class cGraph
             End If
         End If
     End Sub
+    Private Sub DrawCurve(ByVal series As clSeries.ChartProperty)
+        G.ResetTransform()
+        ' Joins the first idx columns only: while idx is 0 the single column is a placeholder, and
+        ' one point makes no line.
+        If series.idx > 1 Then
+            Dim Points(series.idx - 1) As PointF
+            For i As Integer = 0 To series.idx - 1
+                ConvertCoords(series.Series(0, i), series.Series(1, i), Points(i).X, Points(i).Y)
+            Next
+            G.DrawLines(New Pen(series.Color, 1), Points)
+        End If
+        Invalidate()
+    End Sub
+    Private Sub DrawCurveWithPsects(ByVal series As clSeries.ChartProperty)
+        DrawCurve(series)
+        If series.PsectsVisible Then
+            For i As Integer = 0 To series.idx - 1
+                DrawPsect(G, series.Series(0, i), series.Series(1, i), series.Color)
+            Next
+        End If
+    End Sub
     Function GetTrendKoef(ByVal series As clSeries.ChartProperty, ByVal exponent As Integer, ByVal Swap As Boolean) As Double()
         Dim Points(series.Series.GetUpperBound(1)) As System.Drawing.Point
         Dim i As Integer
