@@ -429,6 +429,240 @@ Partial Public Class clDevice
 
 #End Region
 
+#Region "Read Write Koef"
+    ''' <summary>
+    ''' Команды обмена слотами KOEF: &amp;H01 чтение {first, count}, &amp;H02 запись {first, count, значения}.
+    ''' </summary>
+    Private Const CMD_READ_KOEF As Byte = &H1
+    Private Const CMD_WRITE_KOEF As Byte = &H2
+    ''' <summary>
+    ''' Slots per frame. The protocol allows up to 63 (the length is one byte); shorter frames keep
+    ''' each answer well inside the timeout at low baud rates and give the progress bar its steps.
+    ''' </summary>
+    Private Const KOEF_IN_FRAME As Integer = 16
+
+    ''' <summary>
+    ''' One read frame: count slots from first go into DeviceDevice without change flags. False when
+    ''' no answer of count Singles came.
+    ''' </summary>
+    Private Function ReadKoefFrame(ByVal first As Integer, ByVal count As Integer) As Boolean
+        Dim VAL() As Byte = {0}
+        Dim data() As Byte = {CByte(first), CByte(count)}
+
+        If Not comport.SendRec(AdressZero, VAL, CMD_READ_KOEF, data, 1000, 2, True, 10) Then Return False
+        If VAL Is Nothing OrElse VAL.Length < count * 4 Then Return False
+        For i As Integer = 0 To count - 1
+            DeviceDevice.KOEF(first + i, False) = BitConverter.ToSingle(VAL, i * 4)
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' One write frame with DeviceProgram's slots first to first + count - 1. Once the device
+    ''' confirms {first, count}, DeviceDevice gets the same values without change flags and these
+    ''' slots' change flags in DeviceProgram are cleared.
+    ''' </summary>
+    Private Function WriteKoefFrame(ByVal first As Integer, ByVal count As Integer) As Boolean
+        Dim VAL() As Byte = {0}
+        Dim values(count - 1) As Single
+        Dim data(1 + count * 4) As Byte
+
+        data(0) = CByte(first)
+        data(1) = CByte(count)
+        For i As Integer = 0 To count - 1
+            values(i) = DeviceProgram.KOEF(first + i)
+            BitConverter.GetBytes(values(i)).CopyTo(data, 2 + i * 4)
+        Next
+        If Not comport.SendRec(AdressZero, VAL, CMD_WRITE_KOEF, data, 1000, 2, True, 10) Then Return False
+        If VAL Is Nothing OrElse VAL.Length < 2 OrElse VAL(0) <> first OrElse VAL(1) <> count Then Return False
+        For i As Integer = 0 To count - 1
+            DeviceDevice.KOEF(first + i, False) = values(i)
+            DeviceProgram.Reset(False, first + i)
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Reads every slot into DeviceDevice. RUN starts it without an argument for ReadAll and with
+    ''' True for VerifyAll; only the finish event differs. The first unanswered frame ends the read.
+    ''' </summary>
+    Private Sub DoWork_ReadAll(ByVal verify As Object)
+        Dim cmdFinish As eCMD = eCMD.ReadAll
+        Dim text As String = "Чтение настроек"
+        If verify IsNot Nothing AndAlso CBool(verify) Then
+            cmdFinish = eCMD.VerifyAll
+            text = "Проверка настроек"
+        End If
+        comport.log.WriteLine(text)
+
+        Dim size As Integer = DeviceProgram.GetArraySystem(eSYSTEM.SIZE_DEVICE)
+        Dim first As Integer = 0
+        Dim count As Integer
+        Dim errcount As Integer = 0
+        Dim rezult As DialogResult = DialogResult.None
+
+        If DeviceProgram.GetTypeDevice <> clDeviceInfo.eDevices.NONE Then
+            Try
+                SubUIMessage(text, 0, size)
+                If Not serial.IsOpen Then
+                    serial.Open()
+                End If
+                Do While first < size
+                    count = Math.Min(KOEF_IN_FRAME, size - first)
+                    If Not ReadKoefFrame(first, count) Then
+                        errcount += 1
+                        Exit Do
+                    End If
+                    first += count
+                    SubUIMessage(text, first, size)
+                Loop
+                serial.Close()
+                If errcount = 0 Then
+                    rezult = DialogResult.OK
+                    SubUIMessage("OK.", size, size)
+                Else
+                    SubUIMessage("Ошибка чтения настроек.", size, size)
+                End If
+            Catch ex As Exception
+                comport.log.WriteLine(ex.Message)
+                SubUIMessage(ex.Message, size, size)
+                errcount += 1
+                If serial.IsOpen Then serial.Close()
+            End Try
+        Else
+            SubUIMessage("Ошибка чтения настроек.", size, size)
+        End If
+
+        thread = Nothing
+        If mParent.IsHandleCreated Then mParent.Invoke(New delegatUIFinish(AddressOf UIFinish), cmdFinish, rezult)
+        RequestToReconect(errcount)
+    End Sub
+
+    ''' <summary>
+    ''' Writes DeviceProgram's changed slots: each run of neighbouring changed slots goes out in
+    ''' frames of at most KOEF_IN_FRAME. The first unanswered frame ends the write; the slots not
+    ''' written keep their change flags.
+    ''' </summary>
+    Private Sub DoWork_WriteAll()
+        comport.log.WriteLine("Запись настроек")
+        Dim size As Integer = DeviceProgram.GetArraySystem(eSYSTEM.SIZE_DEVICE)
+        Dim first As Integer = 0
+        Dim count As Integer
+        Dim done As Integer = 0
+        Dim max_value As Integer = 0
+        Dim errcount As Integer = 0
+        Dim rezult As DialogResult = DialogResult.None
+
+        If DeviceProgram.GetTypeDevice <> clDeviceInfo.eDevices.NONE Then
+            Try
+                For i As Integer = 0 To size - 1
+                    If DeviceProgram.IsChangeKoef(i) Then max_value += 1
+                Next
+                SubUIMessage("Запись настроек", 0, max_value)
+                If Not serial.IsOpen Then
+                    serial.Open()
+                End If
+                Do While first < size
+                    If DeviceProgram.IsChangeKoef(first) Then
+                        count = 1
+                        Do While count < KOEF_IN_FRAME AndAlso first + count < size AndAlso DeviceProgram.IsChangeKoef(first + count)
+                            count += 1
+                        Loop
+                        If Not WriteKoefFrame(first, count) Then
+                            errcount += 1
+                            Exit Do
+                        End If
+                        done += count
+                        SubUIMessage("Запись настроек", done, max_value)
+                        first += count
+                    Else
+                        first += 1
+                    End If
+                Loop
+                serial.Close()
+                If errcount = 0 Then
+                    rezult = DialogResult.OK
+                    SubUIMessage("OK.", max_value, max_value)
+                Else
+                    SubUIMessage("Ошибка записи настроек.", max_value, max_value)
+                End If
+            Catch ex As Exception
+                comport.log.WriteLine(ex.Message)
+                SubUIMessage(ex.Message, max_value, max_value)
+                errcount += 1
+                If serial.IsOpen Then serial.Close()
+            End Try
+            ' Each written slot already left DeviceProgram's flags in WriteKoefFrame; DeviceDevice
+            ' only mirrors the device, so none of its flags stays set.
+            DeviceDevice.Reset(False)
+        Else
+            SubUIMessage("Ошибка записи настроек.", max_value, max_value)
+        End If
+
+        thread = Nothing
+        If mParent.IsHandleCreated Then mParent.Invoke(New delegatUIFinish(AddressOf UIFinish), eCMD.WriteAll, rezult)
+        RequestToReconect(errcount)
+    End Sub
+
+    ''' <summary>
+    ''' Writes one sensor's calibration slots 6·i to 6·i+5 and its capacity slot 24+i from
+    ''' DeviceProgram, changed or not. sensor is the index 0 to 3 that RUN passes on.
+    ''' </summary>
+    Private Sub DoWork_WriteKoef(ByVal sensor As Object)
+        Dim idx As Integer = CInt(sensor)
+        Dim text As String = "Запись коэффициентов датчика " & (idx + 1).ToString
+        comport.log.WriteLine(text)
+        Dim max_value As Integer = 7
+        Dim errcount As Integer = 0
+        Dim rezult As DialogResult = DialogResult.None
+
+        If DeviceProgram.GetTypeDevice <> clDeviceInfo.eDevices.NONE Then
+            Try
+                SubUIMessage(text, 0, max_value)
+                If Not serial.IsOpen Then
+                    serial.Open()
+                End If
+                If WriteKoefFrame(6 * idx, 6) Then
+                    SubUIMessage(text, 6, max_value)
+                    If Not WriteKoefFrame(24 + idx, 1) Then
+                        errcount += 1
+                    End If
+                Else
+                    errcount += 1
+                End If
+                serial.Close()
+                If errcount = 0 Then
+                    rezult = DialogResult.OK
+                    SubUIMessage("OK.", max_value, max_value)
+                Else
+                    SubUIMessage("Ошибка записи коэффициентов.", max_value, max_value)
+                End If
+            Catch ex As Exception
+                comport.log.WriteLine(ex.Message)
+                SubUIMessage(ex.Message, max_value, max_value)
+                errcount += 1
+                If serial.IsOpen Then serial.Close()
+            End Try
+        Else
+            SubUIMessage("Ошибка записи коэффициентов.", max_value, max_value)
+        End If
+
+        thread = Nothing
+        If mParent.IsHandleCreated Then mParent.Invoke(New delegatUIFinish(AddressOf UIFinish), eCMD.WriteKoef, rezult)
+        RequestToReconect(errcount)
+    End Sub
+
+    ''' <summary>
+    ''' Copies every slot of source into dest without change flags; dest's flags stay as they are.
+    ''' </summary>
+    Public Sub FillDeviceInfo(ByVal source As clDeviceInfo, ByVal dest As clDeviceInfo)
+        For i As Integer = 0 To source.GetArraySystem(eSYSTEM.SIZE_DEVICE) - 1
+            dest.KOEF(i, False) = source.KOEF(i)
+        Next
+    End Sub
+
+#End Region
+
 #Region "Threads"
 
 
@@ -442,6 +676,55 @@ Partial Public Class clDevice
             _ThreadValuesStatus = value
         End Set
     End Property
+
+    ''' <summary>
+    ''' Measurement stream: while ThreadValuesStatus stays True, reads the measured frequencies and
+    ''' volumes (slots 39 to 46, one frame) into DeviceDevice and tells the window after each read.
+    ''' The window ends it by setting ThreadValuesStatus False; an unanswered read ends it too, with
+    ''' a result that is not OK.
+    ''' </summary>
+    Private Sub DoWork_ThreadValuesOnOff()
+        comport.log.WriteLine("Измерение")
+        Dim errcount As Integer = 0
+        Dim rezult As DialogResult = DialogResult.None
+
+        If DeviceProgram.GetTypeDevice <> clDeviceInfo.eDevices.NONE Then
+            ThreadValuesStatus = True
+            Try
+                SubUIMessage("Измерение", 1, 1)
+                If Not serial.IsOpen Then
+                    serial.Open()
+                End If
+                Do While ThreadValuesStatus
+                    If Not ReadKoefFrame(39, 8) Then
+                        errcount += 1
+                        Exit Do
+                    End If
+                    SubUIValuesSend()
+                    System.Threading.Thread.Sleep(200)
+                Loop
+                serial.Close()
+                If errcount = 0 Then
+                    rezult = DialogResult.OK
+                    SubUIMessage("Измерение отключено.", 1, 1)
+                Else
+                    SubUIMessage("Ошибка чтения измерений.", 1, 1)
+                End If
+            Catch ex As Exception
+                comport.log.WriteLine(ex.Message)
+                SubUIMessage(ex.Message, 1, 1)
+                errcount += 1
+                If serial.IsOpen Then serial.Close()
+            End Try
+            ThreadValuesStatus = False
+        Else
+            SubUIMessage("Ошибка чтения измерений.", 1, 1)
+        End If
+
+        thread = Nothing
+        If mParent.IsHandleCreated Then mParent.Invoke(New delegatUIFinish(AddressOf UIFinish), eCMD.ThreadValuesOnOff, rezult)
+        RequestToReconect(errcount)
+    End Sub
 
 #End Region
 

@@ -277,5 +277,45 @@ Partial Public Class clDeviceInfo
             End If
         End Set
     End Property
+    ''' <summary>
+    ''' Заводские значения: калибровка и объёмы баков 0, переключатели 0, настройки в пределах,
+    ''' которые принимают панели окна. Изменённые слоты помечаются по правилу KOEF, так что WriteAll
+    ''' затем их отправит.
+    ''' </summary>
+    Public Sub [Default]()
+        ' Калибровка датчиков 1-4 (0-23) и полный объём баков 1-4 (24-27).
+        For i As Integer = 0 To 27
+            KOEF(i) = 0
+        Next
+        KOEF(28) = 1        ' время измерения (1-255)
+        KOEF(29) = 500      ' вход Fmin
+        KOEF(30) = 1500     ' вход Fmax (не меньше Fmin + 500)
+        KOEF(31) = 500      ' выход Fmin
+        KOEF(32) = 1500     ' выход Fmax (не меньше Fmin + 500)
+        KOEF(33) = 0        ' протокол ASCII
+        KOEF(34) = 0        ' поток данных выключен
+        KOEF(35) = 1        ' сетевой адрес
+        ' Переключатели устройства.
+        For i As Integer = BaseTypes.Const_Device.STP_LINE2 To BaseTypes.Const_Device.STP_LINE8
+            KOEF(i) = 0
+        Next
+    End Sub
+    ''' <summary>
+    ''' SIZE_DEVICE gives the number of KOEF slots, nums_koef + 1.
+    ''' </summary>
+    Public Function GetArraySystem(ByVal key As eSYSTEM) As Integer
+        Select Case key
+            Case eSYSTEM.SIZE_DEVICE
+                Return nums_koef + 1
+        End Select
+        Return 0
+    End Function
 #End Region
 End Class
+''' <summary>
+''' Величины, которые отдаёт clDeviceInfo.GetArraySystem.
+''' </summary>
+Public Enum eSYSTEM As Integer
+    ''' <summary>Число слотов KOEF.</summary>
+    SIZE_DEVICE
+End Enum
