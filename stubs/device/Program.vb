@@ -206,11 +206,11 @@ Public Module Program
 
     ''' <summary>
     ''' Moves each input's frequency along its own slow sine sweep inside 100-3000 Hz (periods
-    ''' 60, 75, 90 and 120 s) and computes the volumes from the calibration slots.
+    ''' 120, 150, 180 and 240 s) and computes the volumes from the calibration slots.
     ''' </summary>
     Private Sub Measure()
         Dim t As Double = Clock.Elapsed.TotalSeconds
-        Dim periods As Double() = {60, 75, 90, 120}
+        Dim periods As Double() = {120, 150, 180, 240}
         For i As Integer = 0 To 3
             Dim f As Double = 1550 + 1200 * Math.Sin(2 * Math.PI * t / periods(i) + i * Math.PI / 2)
             Slots(39 + i) = CSng(f)
