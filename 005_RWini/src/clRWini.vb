@@ -19,34 +19,16 @@ Public Class clRWini
 
 #Region "Read / write"
 
-    ' The settings are the lines in the [Settings] section and those before any section header
-    ' (a start script may add bare KEY=value lines to the file).
-
-    Private Shared Function IsHeader(ByVal line As String) As Boolean
-        Dim t As String = line.Trim()
-        Return t.StartsWith("[") AndAlso t.EndsWith("]")
-    End Function
-
-    Private Shared Function KeyOf(ByVal line As String) As String
-        Dim i As Integer = line.IndexOf("="c)
-        If i < 0 Then Return Nothing
-        Return line.Substring(0, i).Trim()
-    End Function
-
     ''' <summary>
-    ''' The value of key; when the key appears more than once the last line wins.
+    ''' The value of key; a start script may append lines, so the last line of a key wins.
     ''' </summary>
     Private Shared Function ReadValue(ByVal key As String, ByVal defaultValue As String) As String
-        If Not File.Exists(FilePath) Then Return defaultValue
         Dim value As String = defaultValue
-        Dim inSection As Boolean = True
-        For Each line As String In File.ReadAllLines(FilePath)
-            If IsHeader(line) Then
-                inSection = String.Equals(line.Trim(), Section, StringComparison.OrdinalIgnoreCase)
-            ElseIf inSection AndAlso String.Equals(KeyOf(line), key, StringComparison.OrdinalIgnoreCase) Then
-                value = line.Substring(line.IndexOf("="c) + 1).Trim()
-            End If
-        Next
+        If File.Exists(FilePath) Then
+            For Each line As String In File.ReadAllLines(FilePath)
+                If line.StartsWith(key & "=") Then value = line.Substring(key.Length + 1)
+            Next
+        End If
         Return value
     End Function
 
@@ -56,27 +38,15 @@ Public Class clRWini
     Private Shared Sub WriteValue(ByVal key As String, ByVal value As String)
         Dim lines As New List(Of String)
         If File.Exists(FilePath) Then lines.AddRange(File.ReadAllLines(FilePath))
-        Dim newLine As String = key & "=" & value
+        If lines.Count = 0 Then lines.Add(Section)
         Dim found As Boolean = False
-        Dim inSection As Boolean = True
-        Dim sectionEnd As Integer = 0
         For i As Integer = 0 To lines.Count - 1
-            If IsHeader(lines(i)) Then
-                inSection = String.Equals(lines(i).Trim(), Section, StringComparison.OrdinalIgnoreCase)
-            ElseIf inSection AndAlso String.Equals(KeyOf(lines(i)), key, StringComparison.OrdinalIgnoreCase) Then
-                lines(i) = newLine
+            If lines(i).StartsWith(key & "=") Then
+                lines(i) = key & "=" & value
                 found = True
             End If
-            If inSection Then sectionEnd = i + 1
         Next
-        If Not found Then
-            If lines.Count = 0 Then
-                lines.Add(Section)
-                lines.Add(newLine)
-            Else
-                lines.Insert(sectionEnd, newLine)
-            End If
-        End If
+        If Not found Then lines.Add(key & "=" & value)
         File.WriteAllLines(FilePath, lines.ToArray())
     End Sub
 
