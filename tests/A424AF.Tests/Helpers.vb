@@ -75,6 +75,26 @@ Public Module Ui
         Return If(p IsNot Nothing, CStr(p.GetValue(f)), f.Text)
     End Function
 
+    Private primed As Boolean
+
+    ''' <summary>
+    ''' A new file's path in a folder beside the tests that is never deleted. Mono's file dialog
+    ''' opens where the last one was left (LastFolder in ~/.mono/mwf_config) when the program gives
+    ''' no folder, and hangs if that folder is gone; so the first call shows one dialog in this
+    ''' folder (cancelled) and every dialog of the tests stays in it. Call on the UI thread.
+    ''' </summary>
+    Public Function NewFile(name As String) As String
+        Dim dir = Path.Combine(Base, "files")
+        Directory.CreateDirectory(dir)
+        If Not primed Then
+            Using d As New Dialogs(Function(f) DialogResult.Cancel), o As New OpenFileDialog With {.InitialDirectory = dir}
+                o.ShowDialog()
+            End Using
+            primed = True
+        End If
+        Return Path.Combine(dir, Guid.NewGuid().ToString("N").Substring(0, 8) & "-" & name)
+    End Function
+
     ''' <summary>Answers a file dialog through its own controls: types path and presses Save/Open.</summary>
     Public Function FileAnswer(path As String) As Func(Of Form, DialogResult)
         Return Function(f)

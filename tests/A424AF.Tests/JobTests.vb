@@ -189,71 +189,65 @@ Public Class JobTests
     End Sub
 
     <Fact> Public Sub SaveAll_ThenOpen_RestoresTables_MissingSectionRefused()
-        Using line As New Line(standIn:=False)
-            Dim file = Path.Combine(line.Dir, "all.txt")
-            Dim bad = Path.Combine(line.Dir, "bad.txt")
-            Run(Sub()
-                    Dim saved1 = "", saved2 = ""
-                    Using w As New Main("none", extra:="GCF_PATH=" & line.Dir & "/")
-                        w.Sensor(1).AddPoints(10, 100, 200)
-                        w.Sensor(2).rb_sliv.PerformClick()
-                        w.Sensor(2).AddPoints(5, 900, 800, 700)
-                        saved1 = w.Sensor(1).Rows()
-                        saved2 = w.Sensor(2).Rows()
-                        Using d As New Dialogs(FileAnswer(file))
-                            w.Click("btnSave")
-                        End Using
+        Run(Sub()
+                Dim file = NewFile("all.txt"), bad = NewFile("bad.txt")
+                Dim saved1 = "", saved2 = ""
+                Using w As New Main("none", extra:="GCF_PATH=" & Path.GetDirectoryName(file) & "/")
+                    w.Sensor(1).AddPoints(10, 100, 200)
+                    w.Sensor(2).rb_sliv.PerformClick()
+                    w.Sensor(2).AddPoints(5, 900, 800, 700)
+                    saved1 = w.Sensor(1).Rows()
+                    saved2 = w.Sensor(2).Rows()
+                    Using d As New Dialogs(FileAnswer(file))
+                        w.Click("btnSave")
                     End Using
-                    Using w As New Main("none")
-                        Using d As New Dialogs(FileAnswer(file))
-                            w.Click("btnOpen")
-                        End Using
-                        Assert.Equal(saved1, w.Sensor(1).Rows())
-                        Assert.Equal(saved2, w.Sensor(2).Rows())
-                        Assert.True(w.Sensor(2).rb_sliv.Checked)
-                        Assert.Equal("", w.Sensor(3).Rows())
+                End Using
+                Using w As New Main("none")
+                    Using d As New Dialogs(FileAnswer(file))
+                        w.Click("btnOpen")
+                    End Using
+                    Assert.Equal(saved1, w.Sensor(1).Rows())
+                    Assert.Equal(saved2, w.Sensor(2).Rows())
+                    Assert.True(w.Sensor(2).rb_sliv.Checked)
+                    Assert.Equal("", w.Sensor(3).Rows())
 
-                        IO.File.WriteAllText(bad, "[1]" & vbCrLf & "1" & vbTab & "5" & vbTab & "0" & vbCrLf & "[2]" & vbCrLf & "[4]" & vbCrLf)
-                        Dim msg = ""
-                        Using d As New Dialogs(FileAnswer(bad), Function(f)
-                                                                    msg = TextOf(f)
-                                                                    Return DialogResult.OK
-                                                                End Function)
-                            w.Click("btnOpen")
-                        End Using
-                        Assert.Equal("Нет данных для третьего датчика!", msg)
-                        Assert.Equal(saved1, w.Sensor(1).Rows())
-                        Assert.Equal(saved2, w.Sensor(2).Rows())
+                    IO.File.WriteAllText(bad, "[1]" & vbCrLf & "1" & vbTab & "5" & vbTab & "0" & vbCrLf & "[2]" & vbCrLf & "[4]" & vbCrLf)
+                    Dim msg = ""
+                    Using d As New Dialogs(FileAnswer(bad), Function(f)
+                                                                msg = TextOf(f)
+                                                                Return DialogResult.OK
+                                                            End Function)
+                        w.Click("btnOpen")
                     End Using
-                End Sub)
-        End Using
+                    Assert.Equal("Нет данных для третьего датчика!", msg)
+                    Assert.Equal(saved1, w.Sensor(1).Rows())
+                    Assert.Equal(saved2, w.Sensor(2).Rows())
+                End Using
+            End Sub)
     End Sub
 
     <Fact> Public Sub SensorTable_SaveThenOpen()
-        Using line As New Line(standIn:=False)
-            Dim file = Path.Combine(line.Dir, "s1.txt")
-            Run(Sub()
-                    Dim saved = ""
-                    Using w As New Main("none")
-                        Dim s = w.Sensor(1)
-                        s.rb_sliv.PerformClick()
-                        s.AddPoints(20, 2000, 1500, 1000)
-                        saved = s.Rows()
-                        Using d As New Dialogs(FileAnswer(file))
-                            s.Press("btnSave")
-                        End Using
+        Run(Sub()
+                Dim file = NewFile("s1.txt"), saved = ""
+                Using w As New Main("none")
+                    Dim s = w.Sensor(1)
+                    s.rb_sliv.PerformClick()
+                    s.AddPoints(20, 2000, 1500, 1000)
+                    saved = s.Rows()
+                    Using d As New Dialogs(FileAnswer(file))
+                        s.Press("btnSave")
                     End Using
-                    Using w As New Main("none")
-                        Dim s = w.Sensor(1)
-                        Using d As New Dialogs(FileAnswer(file))
-                            s.Press("btnOpen")
-                        End Using
-                        Assert.Equal(saved, s.Rows())
-                        Assert.True(s.rb_sliv.Checked)
-                        Assert.Equal("1000/0;1500/20;2000/40", s.Chart())
+                End Using
+                Using w As New Main("none")
+                    Dim s = w.Sensor(1)
+                    Using d As New Dialogs(FileAnswer(file))
+                        s.Press("btnOpen")
                     End Using
-                End Sub)
-        End Using
+                    Assert.Equal(saved, s.Rows())
+                    Assert.True(s.rb_sliv.Checked)
+                    Assert.Equal("1000/0;1500/20;2000/40", s.Chart())
+                End Using
+            End Sub)
     End Sub
 
     <Fact> Public Sub Default_TwiceConfirmed_WritesFactoryValues()
