@@ -47,7 +47,8 @@ Public Class TarirovkaTests
         Run(Sub()
                 Using s As New UserControl1
                     Dim t = s.ConvertToTable(String.Join(vbCrLf, "1" & vbTab & "100" & vbTab & "0", "header",
-                        "2" & vbTab & "200" & vbTab & "10", "a" & vbTab & "b", "3" & vbTab & "x" & vbTab & "5",
+                        "2" & vbTab & "200" & vbTab & "10", "a" & vbTab & "b", "5" & vbTab & "500" & vbTab & "1" & vbTab & "9",
+                        "3" & vbTab & "x" & vbTab & "5",
                         "4" & vbTab & "400" & vbTab & "20", ""))
                     Assert.Equal("1/100/0;2/200/10", String.Join(";", t.Rows.Cast(Of DataSet1.tblDataRow).Select(Function(r) r.ID & "/" & r.Freq & "/" & r.Bulk)))
                 End Using
