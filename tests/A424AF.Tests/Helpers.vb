@@ -136,12 +136,6 @@ Public NotInheritable Class Dialogs
         timer.Start()
     End Sub
 
-    Public ReadOnly Property Pending As Integer
-        Get
-            Return answers.Count
-        End Get
-    End Property
-
     Private Sub Tick() Handles timer.Tick
         For Each f In Application.OpenForms.Cast(Of Form).ToArray()
             If known.Contains(f) OrElse Not f.Visible Then Continue For
@@ -150,21 +144,21 @@ Public NotInheritable Class Dialogs
                 unexpected.Add(TextOf(f))
                 f.DialogResult = DialogResult.Cancel
             Else
-                Dim r = answers.Dequeue()(f)
-                If r <> DialogResult.None Then f.DialogResult = r
+                Try
+                    Dim r = answers.Dequeue()(f)
+                    If r <> DialogResult.None Then f.DialogResult = r
+                Catch ex As Exception
+                    unexpected.Add(TextOf(f) & ": " & ex.Message)
+                    f.DialogResult = DialogResult.Cancel
+                End Try
             End If
         Next
-    End Sub
-
-    ''' <summary>Pumps until every answer has been used.</summary>
-    Public Sub WaitAll()
-        Until(Function() answers.Count = 0, "dialogs")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
         timer.Dispose()
-        Assert.True(unexpected.Count = 0, "unexpected dialog: " & String.Join(" | ", unexpected))
+        Assert.True(unexpected.Count = 0, "unexpected dialog or failed answer: " & String.Join(" | ", unexpected))
         Assert.True(answers.Count = 0, answers.Count & " dialog(s) never opened")
     End Sub
 End Class
