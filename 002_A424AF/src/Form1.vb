@@ -21,6 +21,10 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
+        ' Under Mono, Load runs inside the window's first CreateHandle, before the window knows its
+        ' thread, so the device worker that Load starts would run its Invoke calls on itself. The
+        ' handle is made here, before Show, so that they reach this thread.
+        CreateHandle()
     End Sub
 
     'Форма переопределяет dispose для очистки списка компонентов.

@@ -680,8 +680,9 @@ Partial Public Class clDevice
     ''' <summary>
     ''' Measurement stream: while ThreadValuesStatus stays True, reads the measured frequencies and
     ''' volumes (slots 39 to 46, one frame) into DeviceDevice and tells the window after each read.
-    ''' The window ends it by setting ThreadValuesStatus False; an unanswered read ends it too, with
-    ''' a result that is not OK.
+    ''' RUN sets ThreadValuesStatus True before the worker starts, so a stop asked for before then
+    ''' still holds. The window ends it by setting ThreadValuesStatus False; an unanswered read ends it
+    ''' too, with a result that is not OK.
     ''' </summary>
     Private Sub DoWork_ThreadValuesOnOff()
         comport.log.WriteLine("Измерение")
@@ -689,7 +690,6 @@ Partial Public Class clDevice
         Dim rezult As DialogResult = DialogResult.None
 
         If DeviceProgram.GetTypeDevice <> clDeviceInfo.eDevices.NONE Then
-            ThreadValuesStatus = True
             Try
                 SubUIMessage("Измерение", 1, 1)
                 If Not serial.IsOpen Then
@@ -716,10 +716,10 @@ Partial Public Class clDevice
                 errcount += 1
                 If serial.IsOpen Then serial.Close()
             End Try
-            ThreadValuesStatus = False
         Else
             SubUIMessage("Ошибка чтения измерений.", 1, 1)
         End If
+        ThreadValuesStatus = False
 
         thread = Nothing
         If mParent.IsHandleCreated Then mParent.Invoke(New delegatUIFinish(AddressOf UIFinish), eCMD.ThreadValuesOnOff, rezult)
@@ -771,6 +771,7 @@ Partial Public Class clDevice
                 Case eCMD.ThreadValuesOnOff
                     thread = New System.Threading.Thread(AddressOf DoWork_ThreadValuesOnOff)
                     thread.SetApartmentState(System.Threading.ApartmentState.MTA)
+                    ThreadValuesStatus = True
                     thread.Start()
 
                 Case eCMD.WriteKoef

@@ -234,8 +234,8 @@ Partial Public Class clDeviceInfo
         Dim str As String = Nothing
         str &= "DEVICE=" & GetTypeDevice.ToString & vbNewLine
         For i = 0 To _koef.GetUpperBound(0)
-            ' The index is followed directly by the value, e.g. K0 = 1.5 gives "K01.500000E+000".
-            str &= "K" & i.ToString & _koef(i).ToString("E", nf) & vbNewLine
+            ' The index, "=" and the value, e.g. K0 = 1.5 gives "K0=1.500000E+000".
+            str &= "K" & i.ToString & "=" & _koef(i).ToString("E", nf) & vbNewLine
         Next
         Try
             ' FileMode.Create overwrites an existing file. Errors are only shown to the user.

@@ -36,7 +36,7 @@ Public Class DeviceTests
                         dev.DeviceProgram.SaveConfig(file)
                         Dim text = IO.File.ReadAllText(file)
                         Assert.Equal("A_424AF_V1", dev.DeviceProgram.GetValueForKey("DEVICE", text))
-                        Assert.Contains(vbNewLine & "K283.300000E+001" & vbNewLine, text)
+                        Assert.Equal("3.300000E+001", dev.DeviceProgram.GetValueForKey("K28", text))
                         Assert.Null(dev.DeviceProgram.GetValueForKey("MISSING", text))
                     End Using
                 End Sub)

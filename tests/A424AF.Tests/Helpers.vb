@@ -13,26 +13,33 @@ Imports Xunit
 ''' timers and modal loops keep running.
 ''' </summary>
 Public Module Ui
-    Private host As Form
+    Private host As Form, stuck As Boolean
     Public ReadOnly Base As String = AppDomain.CurrentDomain.BaseDirectory
 
     Public Sub Run(body As Action)
         SyncLock Base
             If host Is Nothing Then
-                Dim ready As New ManualResetEventSlim
+                Dim ready As New ManualResetEventSlim, failed As Exception = Nothing
                 Dim t As New Thread(Sub()
-                                        host = New Form
-                                        host.CreateControl()
-                                        Dim h = host.Handle
+                                        Try
+                                            Dim f As New Form
+                                            f.CreateControl()
+                                            Dim h = f.Handle
+                                            host = f
+                                        Catch ex As Exception
+                                            failed = ex
+                                        End Try
                                         ready.Set()
-                                        Application.Run()
+                                        If failed Is Nothing Then Application.Run()
                                     End Sub)
                 t.SetApartmentState(ApartmentState.STA)
                 t.IsBackground = True
                 t.Start()
                 ready.Wait()
+                If failed IsNot Nothing Then Throw New InvalidOperationException("UI thread did not start", failed)
             End If
         End SyncLock
+        If stuck Then Throw New TimeoutException("UI thread stuck in an earlier test")
         Dim err As Exception = Nothing
         Dim done = host.BeginInvoke(New MethodInvoker(Sub()
                                                           Try
@@ -41,7 +48,10 @@ Public Module Ui
                                                               err = ex
                                                           End Try
                                                       End Sub))
-        If Not done.AsyncWaitHandle.WaitOne(120000) Then Throw New TimeoutException("UI thread stuck")
+        If Not done.AsyncWaitHandle.WaitOne(120000) Then
+            stuck = True
+            Throw New TimeoutException("UI thread stuck")
+        End If
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
