@@ -3,7 +3,8 @@
 # builds, compiles the C stand-ins, makes the pair beside A424AF.exe (pty/device, pty/program),
 # starts the stand-in on pty/device (arguments go to it, e.g. --name A-424AF_V3), points
 # settings.ini at pty/program when it names no port yet, and runs `mono A424AF.exe` on the
-# current display in the Russian culture its users have. socat and the stand-in end when the window closes.
+# current display in the Russian culture its users have. socat and the stand-in end when the
+# window closes.
 # Without a display: xvfb-run -a ./start.sh
 set -e
 ROOT="$(cd "$(dirname "$0")" && pwd)"
