@@ -8,7 +8,7 @@
  */
 #include <stdint.h>
 
-int64_t LockWindowUpdate(int64_t hwndLock)
+int LockWindowUpdate(intptr_t hwndLock)
 {
     (void)hwndLock;
     return 1;

@@ -56,8 +56,8 @@ Public Class UserControl1
     Public Sub RefreshValuesFromTablezSliv() 'Обновление графика со сливами
         Dim i As Integer = Table.Count
         Values.RemoveAll()
-        ' With zero or one row Values is emptied, but the chart, the total and the calculate
-        ' button keep their previous state.
+        ' With zero or one row Values is emptied and the chart and the total are cleared; the
+        ' calculate button keeps its previous state.
         If i > 1 Then
 
             ' Drain readings run from full to empty, so they are walked in reverse with the sign
@@ -79,6 +79,9 @@ Public Class UserControl1
             Next
             CGraph1.AddChart("Graph1")
             btnCalculate1.Enabled = True
+        Else
+            lblItogo.Text = Values.SumCapacity.ToString
+            CGraph1.ClearSeries()
         End If
     End Sub
 
@@ -417,21 +420,21 @@ Public Class UserControl1
                 Str = "[1]" & vbNewLine & "sliv" & vbNewLine & ConvertToString(Val)
 
             End If
-            Dim fileToWrite As System.IO.FileStream
-            fileToWrite = New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
-            Dim writer As System.IO.StreamWriter
-            writer = New System.IO.StreamWriter(fileToWrite)
+            Dim fileToWrite As System.IO.FileStream = Nothing
+            Dim writer As System.IO.StreamWriter = Nothing
             Try
+                fileToWrite = New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
+                writer = New System.IO.StreamWriter(fileToWrite)
                 writer.Write(Str)
                 writer.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ДУТ Конфигуратор", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 ' The finally block disposes the stream and writer even when the write fails. A
-                ' failed write only shows its message.
-                fileToWrite.Dispose()
+                ' failed open or write only shows its message.
+                If fileToWrite IsNot Nothing Then fileToWrite.Dispose()
                 fileToWrite = Nothing
-                writer.Dispose()
+                If writer IsNot Nothing Then writer.Dispose()
                 writer = Nothing
             End Try
         End If
@@ -452,7 +455,7 @@ Public Class UserControl1
         If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim fileToRead As System.IO.FileStream
-                fileToRead = New System.IO.FileStream(OpenFileDialog2.FileName, System.IO.FileMode.Open)
+                fileToRead = New System.IO.FileStream(OpenFileDialog2.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 Dim reader As System.IO.StreamReader
                 reader = New System.IO.StreamReader(fileToRead)
                 Dim Str As String = reader.ReadToEnd
@@ -504,8 +507,8 @@ Public Class UserControl1
 
         Try
             ' Lines that do not split into exactly three tab-separated fields are skipped, such as
-            ' the trailing empty line. A value that fails to parse ends the loop, and the rows
-            ' parsed so far are returned.
+            ' the trailing empty line. A value that fails to parse is passed on to the caller,
+            ' whose open handler reports the file as damaged.
             Dim Str() As String = val.Split(ControlChars.NewLine)
             For Each Str1 As String In Str
                 Dim Str2() As String = Str1.Split(ControlChars.Tab)
@@ -521,7 +524,7 @@ Public Class UserControl1
                 End If
             Next
         Catch ex As Exception
-
+            Throw
         End Try
         Return DT
     End Function

@@ -270,12 +270,15 @@ Public Class cGraph
 
             'отрисовка графического объекта
             If W <> -1 And H <> -1 Then 'Особо после OnSize обнаружил
+                Dim oldG As Graphics = G, oldBmp As Bitmap = bmp
                 bmp = New Drawing.Bitmap(CInt(W), CInt(H))
                 G = Graphics.FromImage(bmp)
                 ' The chart is drawn into this bitmap and shown as the background image. OnPaint
                 ' adds nothing, so drawing into G and then invalidating is how anything appears on
                 ' screen.
                 Me.BackgroundImage = bmp
+                If oldG IsNot Nothing Then oldG.Dispose()
+                If oldBmp IsNot Nothing Then oldBmp.Dispose()
             End If
         Catch ex As Exception
             ' Any exception, such as a Bitmap of zero width, is only printed to debug output, and
@@ -288,8 +291,10 @@ Public Class cGraph
 
 #Region " Отрисовка объектов "
     Public Sub DrawBound(ByVal g As Graphics) 'рисуем рамку
-        g.DrawLine(New Pen(Color.Black, 2), mLeft, mTop, mLeft, H - mBottom)
-        g.DrawLine(New Pen(Color.Black, 2), mLeft, H - mBottom, W - mRight, H - mBottom)
+        Using p As New Pen(Color.Black, 2)
+            g.DrawLine(p, mLeft, mTop, mLeft, H - mBottom)
+            g.DrawLine(p, mLeft, H - mBottom, W - mRight, H - mBottom)
+        End Using
 
         'линии на осях
         DrawGridX(g)
@@ -316,7 +321,7 @@ Public Class cGraph
         ' Indent 4, so the tick for 10 lands 40 px right of X0.
         For i As Single = mXmin + mStepX To mXmax Step mStepX
             Dim Indent As Single = gW / (mXmax - mXmin)
-            g.DrawLine(Pens.Black, X0 + i * Indent, Y0 + mPointHight / 2, X0 + i * Indent, Y0 - mPointHight / 2)
+            g.DrawLine(Pens.Black, X0 + (i - mXmin) * Indent, Y0 + mPointHight / 2, X0 + (i - mXmin) * Indent, Y0 - mPointHight / 2)
         Next
     End Sub
     Private Sub DrawPointY(ByVal g As Graphics)
@@ -324,21 +329,21 @@ Public Class cGraph
         ' As for X: the first tick is one step above mYmin, and mStepY must be positive.
         For i As Single = mYmin + mStepY To mYmax Step mStepY
             Dim Indent As Single = gH / (mYmax - mYmin)
-            g.DrawLine(Pens.Black, X0 + mPointHight / 2, Y0 - i * Indent, X0 - mPointHight / 2, Y0 - i * Indent)
+            g.DrawLine(Pens.Black, X0 + mPointHight / 2, Y0 - (i - mYmin) * Indent, X0 - mPointHight / 2, Y0 - (i - mYmin) * Indent)
         Next
     End Sub
     Private Sub DrawGridX(ByVal g As Graphics)
         g.ResetTransform()
         For i As Single = mXmin + mStepX To mXmax Step mStepX
             Dim Indent As Single = gW / (mXmax - mXmin)
-            g.DrawLine(New Pen(Color.LightGray, 1), X0 + i * Indent, Y0, X0 + i * Indent, Y0 - gH)
+            g.DrawLine(Pens.LightGray, X0 + (i - mXmin) * Indent, Y0, X0 + (i - mXmin) * Indent, Y0 - gH)
         Next
     End Sub
     Private Sub DrawGridY(ByVal g As Graphics)
         g.ResetTransform()
         For i As Single = mYmin + mStepY To mYmax Step mStepY
             Dim Indent As Single = gH / (mYmax - mYmin)
-            g.DrawLine(New Pen(Color.LightGray, 1), X0, Y0 - i * Indent, X0 + gW, Y0 - i * Indent)
+            g.DrawLine(Pens.LightGray, X0, Y0 - (i - mYmin) * Indent, X0 + gW, Y0 - (i - mYmin) * Indent)
         Next
     End Sub
     Private Sub DrawPointAxisX(ByVal g As Graphics)
@@ -350,7 +355,7 @@ Public Class cGraph
         For i As Single = mXmin + mStepX To mXmax Step mStepX
             Dim Indent As Single = gW / (mXmax - mXmin)
             ' Near line alignment hangs each label below the lower end of its tick.
-            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 + i * Indent, Y0 + mPointHight / 2, drs)
+            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 + (i - mXmin) * Indent, Y0 + mPointHight / 2, drs)
 
         Next
 
@@ -369,7 +374,7 @@ Public Class cGraph
         For i As Single = mYmin + mStepY To mYmax Step mStepY
             Dim Indent As Single = gH / (mYmax - mYmin)
             ' Far alignment puts the label's right edge at the left end of its tick.
-            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 - mPointHight / 2, Y0 - i * Indent, drs)
+            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 - mPointHight / 2, Y0 - (i - mYmin) * Indent, drs)
             tw = g.MeasureString(i.ToString(), mFontPoint).Width
             If tw > maxTW Then maxTW = tw
         Next
@@ -399,7 +404,7 @@ Public Class cGraph
         ' Moves the origin to the left of the Y tick labels, at mid-height of the plot.
         ' DirectionVertical turns the text a quarter turn clockwise, and the extra 180 degrees
         ' make it read from bottom to top.
-        g.TranslateTransform(X0 - mMaxWightTextY - mTextAxisXoffset - mFontAxis.Height / 2, mTop + gH / 2)
+        g.TranslateTransform(X0 - mMaxWightTextY - mTextAxisYoffset - mFontAxis.Height / 2, mTop + gH / 2)
         g.RotateTransform(180)
         g.DrawString(TextAxisY, mFontAxis, Drawing.Brushes.Black, 0, 0, drs)
 
@@ -448,9 +453,11 @@ Public Class cGraph
         ' A filled square of side 2*(PointSize+1) centred on the point: with PointSize 4 it
         ' reaches 5 px each way, 10 px wide. CLng rounds a fractional size first.
         r = New Rectangle(CInt(x_screen - PointSize - 1), CInt(y_screen - PointSize - 1), CInt(CLng(PointSize + 1) << 1), CInt(CLng(PointSize + 1) << 1))
-        g.FillRectangle(New SolidBrush(color), r)
+        Using b As New SolidBrush(color), p As New Pen(color, 1)
+            g.FillRectangle(b, r)
 
-        g.DrawRectangle(New Pen(color, 1), r)
+            g.DrawRectangle(p, r)
+        End Using
 
         'Invalidate
         ri = New Rectangle(CInt(x_screen - PointSize - 1), CInt(y_screen - PointSize - 1), CInt(CLng(1 + (PointSize + 1)) << 1), CInt(CLng(1 + (PointSize + 1)) << 1))
@@ -482,9 +489,8 @@ Public Class cGraph
                     Y1 = series.Series(0, j)
                 End If
             Next
-            ' The trend is a series of its own, keyed "Trend" plus the source key. AddChart
-            ' ignores a key already present, so a repeated trend on the same series appends points
-            ' to the old trend and keeps its first coefficients.
+            ' The trend is a series of its own, keyed "Trend" plus the source key. AddChart with
+            ' coefficients replaces a trend already present, so a repeated trend starts afresh.
             AddSeries("Trend" & series.Key, Color.Black, Koefs, True, False)
             ' When all X are equal the step below would be zero and the loop would never end, so
             ' no curve is drawn in that case.
@@ -527,7 +533,9 @@ Public Class cGraph
             For i As Integer = 0 To series.idx - 1
                 ConvertCoords(series.Series(0, i), series.Series(1, i), Points(i).X, Points(i).Y)
             Next
-            G.DrawLines(New Pen(series.Color, 1), Points)
+            Using p As New Pen(series.Color, 1)
+                G.DrawLines(p, Points)
+            End Using
         End If
         Invalidate()
     End Sub
@@ -573,11 +581,11 @@ Public Class cGraph
         Y_screen = Y0 - GetYscreen(Y)
     End Sub
     Private Function GetXscreen(ByVal X As Single) As Single
-        ' Scales X itself, the same way DrawPointX places ticks, so points and ticks line up.
-        Return X * gW / (mXmax - mXmin)
+        ' Scales X from mXmin, the same way DrawPointX places ticks, so points and ticks line up.
+        Return (X - mXmin) * gW / (mXmax - mXmin)
     End Function
     Private Function GetYscreen(ByVal Y As Single) As Single
-        Return Y * gH / (mYmax - mYmin)
+        Return (Y - mYmin) * gH / (mYmax - mYmin)
     End Function
 #End Region
 
@@ -734,9 +742,8 @@ Public Class cGraph
             vl.Koef = Koef
             vl.Visible = Visible
             vl.PsectsVisible = PsectsVisible
-            If Not mSeries.Contains(KeyChart) Then
-                mSeries.Add(KeyChart, vl)
-            End If
+            ' A series with coefficients (a trend) replaces one of the same key, points and all.
+            mSeries(KeyChart) = vl
         End Sub
 
         Public Sub AddPoint(ByVal KeyChart As String, ByVal X As Single, ByVal Y As Single, ByVal WithEvent As Boolean)
@@ -862,9 +869,9 @@ Public Class cGraph
             a = _b / _a
             b = c / _a
             For Each vl As val In Vals.Values
-                std += Math.Pow(a * vl.x + b / vl.x - vl.y, 2)
+                std += Math.Pow(a + b * vl.x - vl.y, 2)
             Next
-            std /= 8 : std = Math.Round(std, 4)
+            std /= Vals.Count : std = Math.Round(std, 4)
             Select Case Type
                 Case eTrendType.Line 'Linear
                     a = a : b = b

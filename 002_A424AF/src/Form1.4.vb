@@ -53,6 +53,8 @@ Partial Public Class Form1
                     RB_Omnicomm.Checked = False
 
                     RB_ModBus_rtu.Checked = False
+
+                    RB_Torviria_MD.Checked = False
             End Select
 
             ' Full capacity is shown with two decimals. For example, 120.5 becomes "120.50", with
@@ -660,9 +662,12 @@ Partial Public Class Form1
 
                 ' FileMode.Create replaces an existing file of the same name.
                 fS = New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
-                streamW = New System.IO.StreamWriter(fS)
-                streamW.Write(str)
-                streamW.Close()
+                ' Using closes the file also when the write fails.
+                Using fS
+                    streamW = New System.IO.StreamWriter(fS)
+                    streamW.Write(str)
+                    streamW.Close()
+                End Using
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ДУТ Конфигуратор", MessageBoxButtons.OK, MessageBoxIcon.Error)

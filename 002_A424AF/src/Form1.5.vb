@@ -15,7 +15,7 @@ Partial Public Class Form1
         OpenFileDialog2.InitialDirectory = rw.GCF_PATH
         If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
-                Dim fs As New FileStream(OpenFileDialog2.FileName, FileMode.Open)
+                Dim fs As New FileStream(OpenFileDialog2.FileName, FileMode.Open, FileAccess.Read)
                 Dim sr As New StreamReader(CType(fs, Stream))
                 Dim sTable As String = sr.ReadToEnd
                 Dim s As String
@@ -218,6 +218,7 @@ Partial Public Class Form1
                 device.DeviceDevice.KOEF(Const_Device.STP_LINE4, True) = Convert.ToSingle(frm.NumericUpDown1.Value)
                 device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)
             End If
+            frm.Dispose()
 
         End If
     End Sub

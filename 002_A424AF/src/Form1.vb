@@ -11,7 +11,7 @@ Partial Public Class Form1
     ''' window can be locked at a time, so each lock needs a matching unlock or the window stays
     ''' frozen.
     ''' </summary>
-    Public Declare Function LockWindowUpdate Lib "user32" (ByVal hwndLock As Long) As Long
+    Public Declare Function LockWindowUpdate Lib "user32" (ByVal hwndLock As IntPtr) As Boolean
     Private rw As RWini.clRWini
 
     ''' <summary>

@@ -202,6 +202,7 @@ Partial Public Class clDevice
                 ' the next port.
                 comport.log.WriteLine(ex.Message)
                 SubUIMessage(s & " - " & ex.Message, count, max_value)
+                If serial.IsOpen Then serial.Close()
 
             End Try
         Next s
@@ -398,6 +399,7 @@ Partial Public Class clDevice
                 SubUIMessage(ex.Message, retrycntMax, retrycntMax)
                 ' An exception counts as a failed request, so a reconnect is offered.
                 errcount += 1
+                If serial.IsOpen Then serial.Close()
             End Try
         Else
             SubUIMessage("Ошибка записи команды.", retrycntMax, retrycntMax)

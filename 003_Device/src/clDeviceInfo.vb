@@ -239,10 +239,11 @@ Partial Public Class clDeviceInfo
         Next
         Try
             ' FileMode.Create overwrites an existing file. Errors are only shown to the user.
-            Dim fStr As New System.IO.FileStream(Path, IO.FileMode.Create)
-            Dim StreamWriter As New System.IO.StreamWriter(fStr)
-            StreamWriter.Write(str)
-            StreamWriter.Close()
+            Using fStr As New System.IO.FileStream(Path, IO.FileMode.Create)
+                Dim StreamWriter As New System.IO.StreamWriter(fStr)
+                StreamWriter.Write(str)
+                StreamWriter.Close()
+            End Using
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message, "Ошибка!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -105,6 +105,8 @@ Public Class JobTests
     <Fact> Public Sub Stream_ShowsMeasurements_ThenStops()
         Using line As New Line()
             line.SetSlots(5, 42) ' sensor 1 calibration constant: volume 42 at any frequency
+            line.SetSlots(11, 50) ' sensor 2: volume 50, but its capacity (slot 25) stays 0
+            line.SetSlots(24, 84) ' only sensor 1 flagged: output at 42 / 84 of its range
             Run(Sub()
                     Using w As New Main(line.Program)
                         w.Connect()
@@ -115,6 +117,9 @@ Public Class JobTests
                         Dim freq = Double.Parse(f1.Text)
                         Assert.InRange(freq, 100, 3000)
                         Assert.Equal("42.0", w.C(Of Label)("C_sensor1").Text)
+                        Dim outCH = w.C(Of Label)("OutCH")
+                        Until(Function() outCH.Text <> "", "frequency output")
+                        Assert.Equal(1500.0.ToString("N1"), outCH.Text) ' 500 + (2500 - 500) * 42 / 84
                         Assert.Equal(f1.Text, w.Sensor(1).Freq)
                         w.Click("btnStream")
                         Assert.Equal(DialogResult.OK, w.WaitFor(eCMD.ThreadValuesOnOff))
@@ -237,6 +242,19 @@ Public Class JobTests
                     Using d As New Dialogs(FileAnswer(file))
                         s.Press("btnSave")
                     End Using
+                    Dim locked = NewFile("locked.txt"), msg = ""
+                    Using other As New FileStream(locked, FileMode.Create, FileAccess.ReadWrite, FileShare.None),
+                          d As New Dialogs(Function(f)
+                                               f.M(Of SaveFileDialog)("owner").OverwritePrompt = False ' replace it
+                                               Return FileAnswer(locked)(f)
+                                           End Function,
+                                           Function(f)
+                                               msg = TextOf(f)
+                                               Return DialogResult.OK
+                                           End Function)
+                        s.Press("btnSave") ' the file is held by another program: the error is shown
+                    End Using
+                    Assert.Contains(Path.GetFileName(locked), msg)
                 End Using
                 Using w As New Main("none")
                     Dim s = w.Sensor(1)

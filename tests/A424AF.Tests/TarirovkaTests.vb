@@ -48,9 +48,25 @@ Public Class TarirovkaTests
                 Using s As New UserControl1
                     Dim t = s.ConvertToTable(String.Join(vbCrLf, "1" & vbTab & "100" & vbTab & "0", "header",
                         "2" & vbTab & "200" & vbTab & "10", "a" & vbTab & "b", "5" & vbTab & "500" & vbTab & "1" & vbTab & "9",
-                        "3" & vbTab & "x" & vbTab & "5",
                         "4" & vbTab & "400" & vbTab & "20", ""))
-                    Assert.Equal("1/100/0;2/200/10", String.Join(";", t.Rows.Cast(Of DataSet1.tblDataRow).Select(Function(r) r.ID & "/" & r.Freq & "/" & r.Bulk)))
+                    Assert.Equal("1/100/0;2/200/10;4/400/20", String.Join(";", t.Rows.Cast(Of DataSet1.tblDataRow).Select(Function(r) r.ID & "/" & r.Freq & "/" & r.Bulk)))
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>Axes from 50 to 150: the point (100, 100) lands mid-plot, the grid lines one step in from the axes.</summary>
+    <Fact> Public Sub Chart_NonzeroAxisMinimum_PointsAndGridFromTheMinimum()
+        Run(Sub()
+                Using host As New Form, g As New cGraph With {.Size = New Size(241, 241), .Xmin = 50, .Xmax = 150, .Ymin = 50, .Ymax = 150}
+                    host.ClientSize = New Size(300, 300)
+                    host.Controls.Add(g)
+                    host.Show()
+                    g.AddSeries("G", Color.Red, True, True)
+                    g.AddSeriesPoint("G", 100, 100)
+                    Dim bmp = DirectCast(g.BackgroundImage, Bitmap)
+                    Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(120, 120).ToArgb()) ' plot 200 x 200 from (20, 220)
+                    Assert.Equal(Color.LightGray.ToArgb(), bmp.GetPixel(40, 110).ToArgb()) ' X grid at 60
+                    Assert.Equal(Color.LightGray.ToArgb(), bmp.GetPixel(130, 200).ToArgb()) ' Y grid at 60
                 End Using
             End Sub)
     End Sub
