@@ -317,33 +317,29 @@ Public Class cGraph
     Private Sub DrawPointX(ByVal g As Graphics)
         g.ResetTransform()
         ' Ticks start one step past mXmin, so none is drawn at the origin. mStepX must be
-        ' positive, since a zero step never ends the loop. Worked: gW of 400 over 0 to 100 gives
-        ' Indent 4, so the tick for 10 lands 40 px right of X0.
+        ' positive, since a zero step never ends the loop. Worked: with gW of 400 over 0 to 100,
+        ' the tick for 10 lands 40 px right of X0.
         For i As Single = mXmin + mStepX To mXmax Step mStepX
-            Dim Indent As Single = gW / (mXmax - mXmin)
-            g.DrawLine(Pens.Black, X0 + (i - mXmin) * Indent, Y0 + mPointHight / 2, X0 + (i - mXmin) * Indent, Y0 - mPointHight / 2)
+            g.DrawLine(Pens.Black, X0 + GetXscreen(i), Y0 + mPointHight / 2, X0 + GetXscreen(i), Y0 - mPointHight / 2)
         Next
     End Sub
     Private Sub DrawPointY(ByVal g As Graphics)
         g.ResetTransform()
         ' As for X: the first tick is one step above mYmin, and mStepY must be positive.
         For i As Single = mYmin + mStepY To mYmax Step mStepY
-            Dim Indent As Single = gH / (mYmax - mYmin)
-            g.DrawLine(Pens.Black, X0 + mPointHight / 2, Y0 - (i - mYmin) * Indent, X0 - mPointHight / 2, Y0 - (i - mYmin) * Indent)
+            g.DrawLine(Pens.Black, X0 + mPointHight / 2, Y0 - GetYscreen(i), X0 - mPointHight / 2, Y0 - GetYscreen(i))
         Next
     End Sub
     Private Sub DrawGridX(ByVal g As Graphics)
         g.ResetTransform()
         For i As Single = mXmin + mStepX To mXmax Step mStepX
-            Dim Indent As Single = gW / (mXmax - mXmin)
-            g.DrawLine(Pens.LightGray, X0 + (i - mXmin) * Indent, Y0, X0 + (i - mXmin) * Indent, Y0 - gH)
+            g.DrawLine(Pens.LightGray, X0 + GetXscreen(i), Y0, X0 + GetXscreen(i), Y0 - gH)
         Next
     End Sub
     Private Sub DrawGridY(ByVal g As Graphics)
         g.ResetTransform()
         For i As Single = mYmin + mStepY To mYmax Step mStepY
-            Dim Indent As Single = gH / (mYmax - mYmin)
-            g.DrawLine(Pens.LightGray, X0, Y0 - (i - mYmin) * Indent, X0 + gW, Y0 - (i - mYmin) * Indent)
+            g.DrawLine(Pens.LightGray, X0, Y0 - GetYscreen(i), X0 + gW, Y0 - GetYscreen(i))
         Next
     End Sub
     Private Sub DrawPointAxisX(ByVal g As Graphics)
@@ -353,9 +349,8 @@ Public Class cGraph
         drs.LineAlignment = Drawing.StringAlignment.Near
         drs.Alignment = Drawing.StringAlignment.Center
         For i As Single = mXmin + mStepX To mXmax Step mStepX
-            Dim Indent As Single = gW / (mXmax - mXmin)
             ' Near line alignment hangs each label below the lower end of its tick.
-            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 + (i - mXmin) * Indent, Y0 + mPointHight / 2, drs)
+            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 + GetXscreen(i), Y0 + mPointHight / 2, drs)
 
         Next
 
@@ -372,9 +367,8 @@ Public Class cGraph
         drs.LineAlignment = Drawing.StringAlignment.Center
         drs.Alignment = Drawing.StringAlignment.Far
         For i As Single = mYmin + mStepY To mYmax Step mStepY
-            Dim Indent As Single = gH / (mYmax - mYmin)
             ' Far alignment puts the label's right edge at the left end of its tick.
-            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 - mPointHight / 2, Y0 - (i - mYmin) * Indent, drs)
+            g.DrawString(i.ToString(), mFontPoint, Drawing.Brushes.Black, X0 - mPointHight / 2, Y0 - GetYscreen(i), drs)
             tw = g.MeasureString(i.ToString(), mFontPoint).Width
             If tw > maxTW Then maxTW = tw
         Next
@@ -581,7 +575,7 @@ Public Class cGraph
         Y_screen = Y0 - GetYscreen(Y)
     End Sub
     Private Function GetXscreen(ByVal X As Single) As Single
-        ' Scales X from mXmin, the same way DrawPointX places ticks, so points and ticks line up.
+        ' Scales X from mXmin. Ticks, grid lines and labels are placed with it too, so they line up.
         Return (X - mXmin) * gW / (mXmax - mXmin)
     End Function
     Private Function GetYscreen(ByVal Y As Single) As Single
