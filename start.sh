@@ -8,7 +8,7 @@
 # Without a display: xvfb-run -a ./start.sh
 set -e
 ROOT="$(cd "$(dirname "$0")" && pwd)"
-OUT="$ROOT/002_A424AF/src/bin/Debug/net48"
+OUT="$ROOT/A424AF/bin/Debug/net48"
 
 dotnet build "$ROOT/A424AF.sln" -nologo -v quiet
 bash "$ROOT/stubs/build.sh" "$OUT"
