@@ -16,7 +16,7 @@ Partial Public Class Form1
         If OpenFileDialog2.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim fs As New FileStream(OpenFileDialog2.FileName, FileMode.Open, FileAccess.Read)
-                Dim sr As New StreamReader(CType(fs, Stream))
+                Dim sr As New StreamReader(fs)
                 Dim sTable As String = sr.ReadToEnd
                 Dim s As String
 
@@ -129,7 +129,7 @@ Partial Public Class Form1
         If MessageBox.Show("Вы уверены что хотите перезаписать все коэффициенты!", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             If MessageBox.Show("ВНИМАНИЕ!!!! Все параметры будут приведены к заводским, а коэффиценты тарирования будут обнулены!", My.Application.Info.Title, MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
                 enable_panels(False)
-                ' Default fills the program values before RUN is started with the program command.
+                ' Default fills the program values before RUN starts WriteAll.
                 device.DeviceProgram.Default()
                 device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)
             End If
@@ -212,8 +212,8 @@ Partial Public Class Form1
             frm.NumericUpDown1.Value = device.DeviceDevice.KOEF(Const_Device.STP_LINE4, True)
             If frm.ShowDialog() = DialogResult.OK Then
                 enable_panels(False)
-                ' Written to both the program and device copies so they match when the program
-                ' command runs.
+                ' Written to both the program and device copies so they match when WriteAll
+                ' runs.
                 device.DeviceProgram.KOEF(Const_Device.STP_LINE4, True) = Convert.ToSingle(frm.NumericUpDown1.Value)
                 device.DeviceDevice.KOEF(Const_Device.STP_LINE4, True) = Convert.ToSingle(frm.NumericUpDown1.Value)
                 device.RUN(Global.Device.clDevice.eCMD.WriteAll, Nothing)

@@ -48,7 +48,7 @@ Partial Class Form1
         Me.F_sensor4 = New System.Windows.Forms.Label
         Me.F_sensor3 = New System.Windows.Forms.Label
         Me.lblOutCH = New System.Windows.Forms.Label
-        Me.labal1111 = New System.Windows.Forms.Label
+        Me.lblOutH = New System.Windows.Forms.Label
         Me.lblOutA = New System.Windows.Forms.Label
         Me.F_sensor2 = New System.Windows.Forms.Label
         Me.F_sensor1 = New System.Windows.Forms.Label
@@ -485,7 +485,7 @@ Partial Class Form1
         Me.GroupBox4.Controls.Add(Me.F_sensor4)
         Me.GroupBox4.Controls.Add(Me.F_sensor3)
         Me.GroupBox4.Controls.Add(Me.lblOutCH)
-        Me.GroupBox4.Controls.Add(Me.labal1111)
+        Me.GroupBox4.Controls.Add(Me.lblOutH)
         Me.GroupBox4.Controls.Add(Me.lblOutA)
         Me.GroupBox4.Controls.Add(Me.F_sensor2)
         Me.GroupBox4.Controls.Add(Me.F_sensor1)
@@ -551,14 +551,14 @@ Partial Class Form1
         Me.lblOutCH.TabIndex = 0
         Me.lblOutCH.Text = "Выход Ч, Гц"
         '
-        'labal1111
+        'lblOutH
         '
-        Me.labal1111.AutoSize = True
-        Me.labal1111.Location = New System.Drawing.Point(81, 126)
-        Me.labal1111.Name = "labal1111"
-        Me.labal1111.Size = New System.Drawing.Size(50, 13)
-        Me.labal1111.TabIndex = 0
-        Me.labal1111.Text = "Выход Н"
+        Me.lblOutH.AutoSize = True
+        Me.lblOutH.Location = New System.Drawing.Point(81, 126)
+        Me.lblOutH.Name = "lblOutH"
+        Me.lblOutH.Size = New System.Drawing.Size(50, 13)
+        Me.lblOutH.TabIndex = 0
+        Me.lblOutH.Text = "Выход Н"
         '
         'lblOutA
         '

@@ -20,14 +20,13 @@ Partial Public Class Form1
                     lblDevice.Text = device.DeviceProgram.GetName
                     tsProtokolV.Text = device.DeviceProgram.GetFirmware
 
-                    ' IIf returns Object, which is converted to Boolean here. A group or output is
-                    ' enabled only if its function appears in GetFunction.
-                    GB_F.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
-                    GB_USART.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.USART) > -1, True, False)
-                    OutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
-                    lblOutCH.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1, True, False)
-                    OutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1, True, False)
-                    lblOutA.Enabled = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1, True, False)
+                    ' A group or output is enabled only if its function appears in GetFunction.
+                    GB_F.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1
+                    GB_USART.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.USART) > -1
+                    OutCH.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1
+                    lblOutCH.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Частотный_Выход) > -1
+                    OutA.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1
+                    lblOutA.Enabled = Array.IndexOf(device.DeviceProgram.GetFunction, eFunction.Аналоговый_Выход) > -1
 
                     ' cnt is the 1-based tab position. Every tab's controls are re-enabled first,
                     ' so a later connection to a device with more inputs gets them back. Then tabs
@@ -178,7 +177,7 @@ Partial Public Class Form1
                             .RefreshCurve()
                         End With
                     End If
-                    ' END is sent only after the UI has been configured for the connected device.
+                    ' ReadAll is started only after the UI has been configured for the connected device.
                     device.RUN(Global.Device.clDevice.eCMD.ReadAll)
 
                 Case Global.Device.clDevice.eCMD.ReadAll
@@ -333,9 +332,9 @@ Partial Public Class Form1
     ''' <param name="str">Строка сообщения</param>
     ''' <param name="count">Текущее значение</param>
     ''' <param name="max_value">Максимальное значение</param>
-    Private Sub finddevice_MessageEvent(ByVal str As String, _
-                                        ByVal count As Integer, _
-                                        ByVal max_value As Integer) _
+    Private Sub device_MessageEvent(ByVal str As String, _
+                                    ByVal count As Integer, _
+                                    ByVal max_value As Integer) _
         Handles device.EventMessage
         lblInfo.Text = str
 
@@ -406,7 +405,7 @@ Partial Public Class Form1
         ' KOEF(55) = 5 and a reading of 2048 give 2048 * 5 / 4095 ≈ 2.50.
         OUT_AMP = 1.0                   'Величина VVmax (в ВОЛЬТАХ)
         If device.DeviceDevice.GetTypeDevice = eDevices.A_424D_INV Then
-            If device.DeviceDevice.KOEF(54) <> 0 Then 'учитываем коэффициент Ктоку при расчете
+            If device.DeviceDevice.KOEF(Const_Device.STP_LINE2) <> 0 Then 'учитываем коэффициент Ктоку при расчете
                 OUT_AMP = device.DeviceDevice.KOEF(55) / 4095
                 digit = 2
             End If
@@ -500,7 +499,7 @@ Partial Public Class Form1
             ' With KOEF(54) = 1 on A_424D_INV or A_330A_C, all four labels are forced green after
             ' the range checks. cnt is not reset here, so OutH below still counts the out-of-range
             ' channels.
-            If (.KOEF(54) = 1) And (device.DeviceDevice.GetTypeDevice = eDevices.A_424D_INV Or device.DeviceDevice.GetTypeDevice = eDevices.A_330A_C) Then
+            If (.KOEF(Const_Device.STP_LINE2) = 1) And (device.DeviceDevice.GetTypeDevice = eDevices.A_424D_INV Or device.DeviceDevice.GetTypeDevice = eDevices.A_330A_C) Then
                 F_sensor1.BackColor = Color.LightGreen
                 F_sensor2.BackColor = Color.LightGreen
                 F_sensor3.BackColor = Color.LightGreen
@@ -529,7 +528,7 @@ Partial Public Class Form1
                     ' KOEF(59) selects the output scale. With 0, a DispersionCH of 0..1 maps to
                     ' 0.5..4.5; otherwise to 2.5..10.0. DispersionCH = 0.5 gives 2.50 or 6.25.
                     ' Device types not listed always use the first mapping.
-                    If .KOEF(59) = 0 Then
+                    If .KOEF(Const_Device.STP_LINE7) = 0 Then
                         OUT_A = 0.5 + 4 * DispersionCH
                         OutA.Text = OUT_A.ToString("N2")
                     Else

@@ -76,11 +76,11 @@ Partial Public Class Form1
         ' With auto-connect off, the finish handler is called directly with a Cancel result
         ' instead of starting the device run.
         If CBool(rw.CONNECT_TO_START) Then
-            device.RUN(0, Nothing)
+            device.RUN(Global.Device.clDevice.eCMD.DetectDevice, Nothing)
             ' The status text is set after RUN has been started.
             lblDevice.Text = "Поиск...."
         Else
-            device_EventFinish(0, DialogResult.Cancel)
+            device_EventFinish(Global.Device.clDevice.eCMD.DetectDevice, DialogResult.Cancel)
         End If
     End Sub
 

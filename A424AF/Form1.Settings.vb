@@ -7,8 +7,6 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub FillUI()
         Dim oDeviceInfo As Device.clDeviceInfo
-        Dim tmp_true As Boolean
-        Dim tmpSingle As Single
 
         ' An out-of-range value throws when it is assigned to a NumericUpDown. The Catch then
         ' shows the warning, and every control after the failing one keeps its old state.
@@ -21,12 +19,10 @@ Partial Public Class Form1
             ' Fmin is assigned while Fmax still holds its old value. Its handler may push Fmax up
             ' to keep the 500 Hz gap before the next line sets the loaded Fmax.
             NUD_Fmin_in.Value = oDeviceInfo.KOEF(29, True)
-            tmpSingle = oDeviceInfo.KOEF(30, True)
             NUD_Fmax_in.Value = oDeviceInfo.KOEF(30, True)
             ' Output frequency slots 31/32 are only loaded when the program lists Частотный_Выход
             ' among its functions. Otherwise the output controls keep whatever they held.
-            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Частотный_Выход) > -1, True, False)
-            If tmp_true Then
+            If Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Частотный_Выход) > -1 Then
                 NUD_Fmin_out.Value = oDeviceInfo.KOEF(31, True)
                 NUD_Fmax_out.Value = oDeviceInfo.KOEF(32, True)
             End If
@@ -74,7 +70,7 @@ Partial Public Class Form1
                     pnlOutF.Enabled = True
                     chPullUpR.Enabled = True
                     pnl5_10V.Enabled = True
-                    If oDeviceInfo.KOEF(54, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE2, True) = 1 Then
                         pnlInF.Enabled = False
                         rbIN_A.Checked = True
                     Else
@@ -82,7 +78,7 @@ Partial Public Class Form1
                         rbIN_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(57, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE5, True) = 1 Then
                         pnlOutF.Enabled = False
                         pnl5_10V.Enabled = True
                         rbOUT_A.Checked = True
@@ -92,13 +88,13 @@ Partial Public Class Form1
                         rbOUT_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(58, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE6, True) = 1 Then
                         chPullUpR.Checked = True
                     Else
                         chPullUpR.Checked = False
                     End If
 
-                    If oDeviceInfo.KOEF(59, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE7, True) = 0 Then
                         rb5V.Checked = True
                     Else
                         rb10V.Checked = True
@@ -120,7 +116,7 @@ Partial Public Class Form1
                     chPullUpR.Enabled = True
                     pnl5_10V.Enabled = True
                     chPulUpR_Input.Enabled = True
-                    If oDeviceInfo.KOEF(54, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE2, True) = 1 Then
                         pnlInF.Enabled = False
                         rbIN_A.Checked = True
                     Else
@@ -128,7 +124,7 @@ Partial Public Class Form1
                         rbIN_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(57, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE5, True) = 1 Then
                         pnlOutF.Enabled = False
                         pnl5_10V.Enabled = True
                         rbOUT_A.Checked = True
@@ -138,19 +134,19 @@ Partial Public Class Form1
                         rbOUT_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(58, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE6, True) = 1 Then
                         chPullUpR.Checked = True
                     Else
                         chPullUpR.Checked = False
                     End If
 
-                    If oDeviceInfo.KOEF(59, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE7, True) = 0 Then
                         rb5V.Checked = True
                     Else
                         rb10V.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(60, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE8, True) = 0 Then
                         chPulUpR_Input.Checked = False
                     Else
                         chPulUpR_Input.Checked = True
@@ -173,7 +169,7 @@ Partial Public Class Form1
                     chPullUpR.Enabled = True
                     pnl5_10V.Enabled = True
                     chPulUpR_Input.Enabled = True
-                    If oDeviceInfo.KOEF(54, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE2, True) = 1 Then
                         pnlInF.Enabled = False
                         rbIN_A.Checked = True
                     Else
@@ -181,7 +177,7 @@ Partial Public Class Form1
                         rbIN_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(57, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE5, True) = 1 Then
                         pnlOutF.Enabled = False
                         pnl5_10V.Enabled = True
                         rbOUT_A.Checked = True
@@ -191,19 +187,19 @@ Partial Public Class Form1
                         rbOUT_F.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(58, True) = 1 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE6, True) = 1 Then
                         chPullUpR.Checked = True
                     Else
                         chPullUpR.Checked = False
                     End If
 
-                    If oDeviceInfo.KOEF(59, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE7, True) = 0 Then
                         rb5V.Checked = True
                     Else
                         rb10V.Checked = True
                     End If
 
-                    If oDeviceInfo.KOEF(60, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE8, True) = 0 Then
                         chPulUpR_Input.Checked = False
                     Else
                         chPulUpR_Input.Checked = True
@@ -225,7 +221,7 @@ Partial Public Class Form1
                         GB_F.Enabled = False
                         pnl5_10V.Enabled = False
                     End If
-                    If oDeviceInfo.KOEF(59, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE7, True) = 0 Then
                         rb5V.Checked = True
                     Else
                         rb10V.Checked = True
@@ -241,7 +237,7 @@ Partial Public Class Form1
                     pnlOutF.Enabled = False
                     GB_F.Enabled = True
                     pnl5_10V.Enabled = True
-                    If oDeviceInfo.KOEF(59, True) = 0 Then
+                    If oDeviceInfo.KOEF(Const_Device.STP_LINE7, True) = 0 Then
                         rb5V.Checked = True
                     Else
                         rb10V.Checked = True
@@ -264,9 +260,6 @@ Partial Public Class Form1
                     Label14.Text = "Частота, Гц"
             End Select
 
-            ' Checks the write flags before sending. When the program has the Аналоговый_Выход
-            ' function and the output is analog (57 = 1), the output pull-up (58) is forced off
-            ' before WriteAll.
             oDeviceInfo = Nothing
         Catch ex As Exception
             MessageBox.Show("ВНИМАНИЕ!!!" & vbCrLf & "Введены некоректные данные! Возможно не все параметры изменены!", "Конфигуратор", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -295,7 +288,7 @@ Partial Public Class Form1
         If frm_opt.ShowDialog() = Windows.Forms.DialogResult.OK Then
             rw.PORT = frm_opt.Port.Text
             rw.PARITY = frm_opt.Parity.Text
-            rw.HANDSHAKE = frm_opt.DriveThread.Text
+            rw.HANDSHAKE = frm_opt.Handshake.Text
             rw.STOPBITS = frm_opt.StopBits.Text
             rw.BAUDRATE = frm_opt.BaudRate.Text
             rw.DATABITS = frm_opt.DataBits.Value.ToString
@@ -310,11 +303,11 @@ Partial Public Class Form1
         If device.IsProgress = False Then
             enable_panels(False)
 
-            Dim tmp_true As Boolean
-            tmp_true = IIf(Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Аналоговый_Выход) > -1, True, False)
-            If tmp_true Then
-                If device.DeviceProgram.KOEF(57, True) = 1 Then
-                    device.DeviceProgram.KOEF(58, True) = 0
+            ' Checks the write flags before sending. When the program has the Аналоговый_Выход
+            ' function and the output is analog, the output pull-up is forced off before WriteAll.
+            If Array.IndexOf(device.DeviceProgram.GetFunction, Global.Device.clDeviceInfo.eFunction.Аналоговый_Выход) > -1 Then
+                If device.DeviceProgram.KOEF(Const_Device.STP_LINE5, True) = 1 Then
+                    device.DeviceProgram.KOEF(Const_Device.STP_LINE6, True) = 0
                 End If
             End If
 
@@ -502,9 +495,8 @@ Partial Public Class Form1
     ''' One handler for all four sensors. Each recalculation uses dx 1, the same step the write
     ''' handlers use.
     ''' </summary>
-    Private Sub sensor4_CalculataKoefEvent(ByVal sender As Tarirovka.UserControl1) Handles sensor1.CalculataKoefEvent, sensor2.CalculataKoefEvent, sensor3.CalculataKoefEvent, sensor4.CalculataKoefEvent
-        Dim dx_ As Single = 1
-        sender.CalculateTrendAndKoef(dx_)
+    Private Sub sensor_CalculataKoefEvent(ByVal sender As Tarirovka.UserControl1) Handles sensor1.CalculataKoefEvent, sensor2.CalculataKoefEvent, sensor3.CalculataKoefEvent, sensor4.CalculataKoefEvent
+        sender.CalculateTrendAndKoef(1)
     End Sub
     ''' <summary>
     ''' Sensor 4 owns slots 18-23 and capacity slot 27.
@@ -531,8 +523,7 @@ Partial Public Class Form1
     Private Sub sensor1_WriteEvent() Handles sensor1.WriteEvent
         If device.IsProgress = False Then
             If MessageBox.Show("Вы уверены что хотите записать коэффициенты для текущего датчика ?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim dx_ As Single = 1
-                sensor1.CalculateTrendAndKoef(dx_)
+                sensor1.CalculateTrendAndKoef(1)
                 enable_panels(False)
                 device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 0)
             End If
@@ -546,8 +537,7 @@ Partial Public Class Form1
     Private Sub sensor2_WriteEvent() Handles sensor2.WriteEvent
         If device.IsProgress = False Then
             If MessageBox.Show("Вы уверены что хотите записать коэффициенты для текущего датчика ?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim dx_ As Single = 1
-                sensor2.CalculateTrendAndKoef(dx_)
+                sensor2.CalculateTrendAndKoef(1)
                 enable_panels(False)
                 device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 1)
             End If
@@ -561,8 +551,7 @@ Partial Public Class Form1
     Private Sub sensor3_WriteEvent() Handles sensor3.WriteEvent
         If device.IsProgress = False Then
             If MessageBox.Show("Вы уверены что хотите записать коэффициенты для текущего датчика ?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim dx_ As Single = 1
-                sensor3.CalculateTrendAndKoef(dx_)
+                sensor3.CalculateTrendAndKoef(1)
                 enable_panels(False)
                 device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 2)
             End If
@@ -576,8 +565,7 @@ Partial Public Class Form1
     Private Sub sensor4_WriteEvent() Handles sensor4.WriteEvent
         If device.IsProgress = False Then
             If MessageBox.Show("Вы уверены что хотите записать коэффициенты для текущего датчика ?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim dx_ As Single = 1
-                sensor4.CalculateTrendAndKoef(dx_)
+                sensor4.CalculateTrendAndKoef(1)
                 enable_panels(False)
                 device.RUN(Global.Device.clDevice.eCMD.WriteKoef, 3)
             End If
@@ -623,7 +611,6 @@ Partial Public Class Form1
         defaultFileName = defaultFileName.Replace(":", "-")
         SaveFileDialog2.FileName = defaultFileName
 
-        Dim fS As System.IO.FileStream
         Dim streamW As System.IO.StreamWriter
         If (SaveFileDialog2.ShowDialog() = DialogResult.OK) Then
 
@@ -661,9 +648,8 @@ Partial Public Class Form1
             Try
 
                 ' FileMode.Create replaces an existing file of the same name.
-                fS = New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
                 ' Using closes the file also when the write fails.
-                Using fS
+                Using fS As New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
                     streamW = New System.IO.StreamWriter(fS)
                     streamW.Write(str)
                     streamW.Close()

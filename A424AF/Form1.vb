@@ -60,7 +60,7 @@ Partial Public Class Form1
     Friend WithEvents OutA As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents lblOutCH As System.Windows.Forms.Label
-    Friend WithEvents labal1111 As System.Windows.Forms.Label
+    Friend WithEvents lblOutH As System.Windows.Forms.Label
     Friend WithEvents OutCH As System.Windows.Forms.Label
     Friend WithEvents OutH As System.Windows.Forms.Label
     Friend WithEvents CH_ThreadOnOff As System.Windows.Forms.CheckBox

@@ -27,7 +27,7 @@ Partial Class frmOptions1
         Me.Label5 = New System.Windows.Forms.Label
         Me.StopBits = New System.Windows.Forms.ComboBox
         Me.Label6 = New System.Windows.Forms.Label
-        Me.DriveThread = New System.Windows.Forms.ComboBox
+        Me.Handshake = New System.Windows.Forms.ComboBox
         Me.CheckBox1 = New System.Windows.Forms.CheckBox
         Me.chkStartDevice = New System.Windows.Forms.CheckBox
         Me.Label7 = New System.Windows.Forms.Label
@@ -123,13 +123,13 @@ Partial Class frmOptions1
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Управление потоком"
         '
-        'DriveThread
+        'Handshake
         '
-        Me.DriveThread.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.DriveThread.Location = New System.Drawing.Point(140, 147)
-        Me.DriveThread.Name = "DriveThread"
-        Me.DriveThread.Size = New System.Drawing.Size(200, 21)
-        Me.DriveThread.TabIndex = 5
+        Me.Handshake.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Handshake.Location = New System.Drawing.Point(140, 147)
+        Me.Handshake.Name = "Handshake"
+        Me.Handshake.Size = New System.Drawing.Size(200, 21)
+        Me.Handshake.TabIndex = 5
         '
         'CheckBox1
         '
@@ -204,7 +204,7 @@ Partial Class frmOptions1
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.StopBits)
         Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.DriveThread)
+        Me.Controls.Add(Me.Handshake)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.chkStartDevice)
         Me.Controls.Add(Me.Label7)
@@ -235,7 +235,7 @@ Partial Class frmOptions1
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents StopBits As System.Windows.Forms.ComboBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents DriveThread As System.Windows.Forms.ComboBox
+    Friend WithEvents Handshake As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents chkStartDevice As System.Windows.Forms.CheckBox
     Friend WithEvents Label7 As System.Windows.Forms.Label

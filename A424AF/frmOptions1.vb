@@ -14,7 +14,7 @@ Public Class frmOptions1
         Fill(BaudRate, New String() {"1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200"}, rw.BAUDRATE)
         Fill(Parity, System.Enum.GetNames(GetType(System.IO.Ports.Parity)), rw.PARITY)
         Fill(StopBits, New String() {"One", "Two", "OnePointFive"}, rw.STOPBITS)
-        Fill(DriveThread, System.Enum.GetNames(GetType(Handshake)), rw.HANDSHAKE)
+        Fill(Handshake, System.Enum.GetNames(GetType(System.IO.Ports.Handshake)), rw.HANDSHAKE)
         DataBits.Value = CDec(rw.DATABITS)
         CheckBox1.Checked = CBool(rw.AUTO_USB)
         chkStartDevice.Checked = CBool(rw.CONNECT_TO_START)

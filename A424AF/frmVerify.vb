@@ -2,9 +2,9 @@ Public Class frmVerify
     Public Sub New(ByVal dest As Device.clDeviceInfo, ByVal sourse As Device.clDeviceInfo)
         InitializeComponent()
         Dim cont As Control()
-        ' Rows exist only where an r<i> label is on the form, so the bound of 60 just covers them
-        ' all. A new row needs r<i>, k<i>_ and _k<i> together, or cont(0) fails.
-        For i = 0 To 60
+        ' Rows exist only where an r<i> label is on the form, so the last slot index just covers
+        ' them all. A new row needs r<i>, k<i>_ and _k<i> together, or cont(0) fails.
+        For i = 0 To Device.clDeviceInfo.nums_koef
             If Me.Controls.ContainsKey("r" & i.ToString) Then
                 Select Case i
                     ' Coefficients 0 to 23 are shown in exponent form; all later values use

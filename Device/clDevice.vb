@@ -355,15 +355,11 @@ Partial Public Class clDevice
     Private Sub DoWork_SimpleCmd()
         comport.log.WriteLine("Произвольная команда")
         Dim retrycntMax As Integer = 2
-        ' Equals AdressZero.
-        Dim id As Byte = &HFF
         Dim VAL() As Byte = {0}
 
         Dim data() As Byte = _simple_data
 
-        Dim size As Byte = DeviceProgram.GetArraySystem(eSYSTEM.SIZE_DEVICE)
         Dim cmd As Byte = _simple_cmd
-        Dim retrycnt As Integer = 0
         Dim errcount As Integer = 0
         Dim rezult As DialogResult = DialogResult.None
         Dim count As Integer = 0
@@ -378,7 +374,7 @@ Partial Public Class clDevice
                 If Not serial.IsOpen Then
                     serial.Open()
                 End If
-                Dim ReadOk As Boolean = comport.SendRec(id, VAL, cmd, data, 1000, 2, _find_ff, 10)
+                Dim ReadOk As Boolean = comport.SendRec(AdressZero, VAL, cmd, data, 1000, 2, _find_ff, 10)
 
                 If ReadOk Then
                     ' Replaced only on success; otherwise RecCommand keeps returning the previous

@@ -505,27 +505,23 @@ Public Class UserControl1
     Public Function ConvertToTable(ByVal val As String) As DataSet1.tblDataDataTable
         Dim DT As New DataSet1.tblDataDataTable
 
-        Try
-            ' Lines that do not split into exactly three tab-separated fields are skipped, such as
-            ' the trailing empty line. A value that fails to parse is passed on to the caller,
-            ' whose open handler reports the file as damaged.
-            Dim Str() As String = val.Split(ControlChars.NewLine)
-            For Each Str1 As String In Str
-                Dim Str2() As String = Str1.Split(ControlChars.Tab)
-                If Str2.Length = 3 Then
-                    Dim row As DataSet1.tblDataRow = DT.NewtblDataRow
-                    ' Numbers are parsed in the current culture, matching how ConvertToString
-                    ' writes them.
-                    row.ID = CInt(Str2(0))
-                    row.Freq = CDbl(Str2(1))
-                    row.Bulk = CDbl(Str2(2))
-                    DT.AddtblDataRow(row)
-                    Debug.Print("{0} {1} {2}", row.ID, row.Freq, row.Bulk)
-                End If
-            Next
-        Catch ex As Exception
-            Throw
-        End Try
+        ' Lines that do not split into exactly three tab-separated fields are skipped, such as
+        ' the trailing empty line. A value that fails to parse is passed on to the caller,
+        ' whose open handler reports the file as damaged.
+        Dim Str() As String = val.Split(ControlChars.NewLine)
+        For Each Str1 As String In Str
+            Dim Str2() As String = Str1.Split(ControlChars.Tab)
+            If Str2.Length = 3 Then
+                Dim row As DataSet1.tblDataRow = DT.NewtblDataRow
+                ' Numbers are parsed in the current culture, matching how ConvertToString
+                ' writes them.
+                row.ID = CInt(Str2(0))
+                row.Freq = CDbl(Str2(1))
+                row.Bulk = CDbl(Str2(2))
+                DT.AddtblDataRow(row)
+                Debug.Print("{0} {1} {2}", row.ID, row.Freq, row.Bulk)
+            End If
+        Next
         Return DT
     End Function
 

@@ -1013,7 +1013,7 @@ Public Class cGraph
             Dim b0 As Double = b1
             Dim c0 As Double = c1
             Dim r0 As Double = r1
-            Dim Fark1, Fark2 As Double
+            Dim Fark1 As Double
             Dim Koef(2) As Double
             'Вторая строка
             Fark1 = a2 / a1
