@@ -463,24 +463,22 @@ Public Class cGraph
         G.ResetTransform()
         ' At least two points must be stored before fitting.
         If series.idx > 1 Then
-            Dim Points(series.Series.GetUpperBound(1)) As System.Drawing.Point
             Dim i As Integer
             Dim PolyTrends As clPolyTrends = New clPolyTrends
             For i = 0 To series.Series.GetUpperBound(1)
                 PolyTrends.Add(series.Series(0, i), series.Series(1, i))
             Next
 
-            Dim X1, Y1 As Double
+            Dim minX, maxX As Double
             Dim Koefs() As Double = PolyTrends.Execute(exponent)
-            ' X1 and Y1 both scan row 0: X1 collects the smallest X and Y1 the largest X.
-            X1 = series.Series(0, 0)
-            Y1 = series.Series(0, 0)
+            minX = series.Series(0, 0)
+            maxX = series.Series(0, 0)
             For j As Integer = 1 To series.Series.GetUpperBound(1)
-                If series.Series(0, j) < X1 Then
-                    X1 = series.Series(0, j)
+                If series.Series(0, j) < minX Then
+                    minX = series.Series(0, j)
                 End If
-                If series.Series(0, j) > Y1 Then
-                    Y1 = series.Series(0, j)
+                If series.Series(0, j) > maxX Then
+                    maxX = series.Series(0, j)
                 End If
             Next
             ' The trend is a series of its own, keyed "Trend" plus the source key. AddChart with
@@ -488,11 +486,11 @@ Public Class cGraph
             AddSeries("Trend" & series.Key, Color.Black, Koefs, True, False)
             ' When all X are equal the step below would be zero and the loop would never end, so
             ' no curve is drawn in that case.
-            If Y1 > X1 Then
+            If maxX > minX Then
                 Dim Yi As Double
                 ' Samples the fit across the X range in fifty equal steps, e.g. X from 0 to 100 in
                 ' steps of 2.
-                For Xi As Double = X1 To Y1 Step (Y1 - X1) / 50
+                For Xi As Double = minX To maxX Step (maxX - minX) / 50
                     ' For an exponent outside 1 to 6 no case matches and Yi keeps its last value,
                     ' 0 at first.
                     Select Case exponent
