@@ -61,8 +61,7 @@ Public Class clValuesGraf
         Get
             ' Returns a new array of copied structures, so editing its elements does not
             ' change the stored points.
-            Dim V() As clValuesGraf.FCC = CType(mVals.ToArray(GetType(FCC)), FCC())
-            Return V
+            Return CType(mVals.ToArray(GetType(FCC)), FCC())
         End Get
     End Property
 
@@ -78,7 +77,7 @@ Public Class clValuesGraf
             If cnt > 1 Then
                 For i = 0 To mVals.Count - 1
                     V = CType(mVals.Item(i), FCC)
-                    If min > V.Frequency Then min = CType(mVals.Item(i), FCC).Frequency
+                    If min > V.Frequency Then min = V.Frequency
                 Next
             End If
             Return min
@@ -96,7 +95,7 @@ Public Class clValuesGraf
             If cnt > 1 Then
                 For i = 0 To mVals.Count - 1
                     V = CType(mVals.Item(i), FCC)
-                    If max < V.Frequency Then max = CType(mVals.Item(i), FCC).Frequency
+                    If max < V.Frequency Then max = V.Frequency
                 Next
             End If
             Return max
