@@ -513,7 +513,7 @@ Partial Public Class Form1
             ' Mean level over the enabled channels: the sum of KOEF(43..46) of the flagged channels
             ' divided by the sum of the flags KOEF(24..27). Flags 1,1,0,0 with levels 0.4,0.6,0,0
             ' give 1.0 / 2 = 0.5. With no flag set the value stays 0.
-            If SumFreq <> 0 Then DispersionCH = (If(.KOEF(24) > 0, .KOEF(43), 0) + If(.KOEF(25) > 0, .KOEF(44), 0) + If(.KOEF(26) > 0, .KOEF(45), 0) + If(.KOEF(27) > 0, .KOEF(46), 0)) / (.KOEF(24) + .KOEF(25) + .KOEF(26) + .KOEF(27))
+            If SumFreq <> 0 Then DispersionCH = (If(.KOEF(24) > 0, .KOEF(43), 0) + If(.KOEF(25) > 0, .KOEF(44), 0) + If(.KOEF(26) > 0, .KOEF(45), 0) + If(.KOEF(27) > 0, .KOEF(46), 0)) / SumFreq
 
             'Выходной 4-20мА
             If OutA.Enabled Then

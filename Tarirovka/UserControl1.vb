@@ -420,22 +420,16 @@ Public Class UserControl1
                 Str = "[1]" & vbNewLine & "sliv" & vbNewLine & ConvertToString(Val)
 
             End If
-            Dim fileToWrite As System.IO.FileStream = Nothing
-            Dim writer As System.IO.StreamWriter = Nothing
             Try
-                fileToWrite = New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
-                writer = New System.IO.StreamWriter(fileToWrite)
-                writer.Write(Str)
-                writer.Close()
+                ' Using closes the file also when the write fails. A failed open or write only
+                ' shows its message.
+                Using fileToWrite As New System.IO.FileStream(SaveFileDialog2.FileName, System.IO.FileMode.Create)
+                    Dim writer As New System.IO.StreamWriter(fileToWrite)
+                    writer.Write(Str)
+                    writer.Close()
+                End Using
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ДУТ Конфигуратор", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Finally
-                ' The finally block disposes the stream and writer even when the write fails. A
-                ' failed open or write only shows its message.
-                If fileToWrite IsNot Nothing Then fileToWrite.Dispose()
-                fileToWrite = Nothing
-                If writer IsNot Nothing Then writer.Dispose()
-                writer = Nothing
             End Try
         End If
     End Sub
